@@ -49,8 +49,8 @@ Public Class frmMain
     ' "Microsoft Windows NT " is 21 characters, so index 23 is the first digit of the minor
     ' version when the major version has a single digit: "5.2" gives "2" and "5.1" gives "1". With
     ' a two-digit major version the dot falls at index 23 instead. A string shorter than 24
-    ' characters makes Substring throw, which ends the load here.
-    mystr = mystr.Substring(23, 1)
+    ' characters gives "".
+    mystr = Mid(mystr, 24, 1)
     ' Both banners are hidden in the designer, so exactly one of them becomes visible. They share
     ' location 0,0 and size 452x85, so the other one must stay hidden.
     If mystr = "2" Then

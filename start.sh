@@ -1,0 +1,18 @@
+#!/bin/bash
+# Starts the built program under Mono on the stand-in Windows host (see README.md).
+# The host's state (registry, event log, Windows folder) lives in $WS2003_STATE, by default
+# ~/.ws2003-host; it is seeded from stubs/registry on first start. Arguments are passed on.
+here=$(cd "$(dirname "$0")" && pwd)
+state=${WS2003_STATE:-$HOME/.ws2003-host}
+if [ ! -d "$state" ]; then
+  mkdir -p "$state/registry" "$state/home/.mono/registry" "$state/eventlog" "$state/windows"
+  cp -r "$here/stubs/registry/LocalMachine" "$here/stubs/registry/ClassesRoot" "$state/registry/"
+  cp -r "$here/stubs/registry/CurrentUser" "$state/home/.mono/registry/"
+fi
+export MONO_IOMAP=all
+export MONO_REGISTRY_PATH="$state/registry"
+export HOME="$state/home"
+export MONO_EVENTLOG_TYPE="local:$state/eventlog"
+export windir="$state/windows"
+export PATH="$here/stubs/bin:$PATH"
+exec mono "$here/src/bin/Debug/net48/WindowsServer2003.exe" "$@"

@@ -1,0 +1,18 @@
+#!/bin/bash
+# Builds everything and runs the tests under Xvfb on a fresh stand-in Windows host.
+set -e
+here=$(cd "$(dirname "$0")" && pwd)
+dotnet build "$here/tests/WindowsServer2003.Tests.vbproj"
+runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net452)/xunit.console.exe
+state=$(mktemp -d)
+mkdir -p "$state/registry" "$state/home" "$state/eventlog"
+export MONO_IOMAP=all MONO_REGISTRY_PATH="$state/registry" HOME="$state/home" MONO_EVENTLOG_TYPE="local:$state/eventlog"
+export PATH="$here/stubs/bin:$PATH"
+cd "$here/tests/bin/Debug/net48"
+set +e
+xvfb-run -a -s "-screen 0 1024x768x24" mono "$runner" WindowsServer2003.Tests.dll -parallel none -noshadow "$@" | tee "$state/out.txt"
+rc=${PIPESTATUS[0]}
+# The plain closing line: N passed, N failed.
+grep -oP 'Total: \K\d+, Errors: \d+, Failed: \d+' "$state/out.txt" | awk -F', ' '{split($2,e,": "); split($3,f,": "); print $1-e[2]-f[2] " passed, " e[2]+f[2] " failed"}'
+rm -rf "$state"
+exit $rc

@@ -1,0 +1,93 @@
+Imports System.Reflection
+Imports System.Xml
+Imports Microsoft.Win32
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' The stand-in Windows host for the tests: a fresh copy of the registry seed, an empty event log
+''' and a new Windows folder for each test, and an answerer for the message boxes the forms show.
+''' The test script sets MONO_REGISTRY_PATH, HOME, MONO_EVENTLOG_TYPE and MONO_IOMAP.
+''' </summary>
+Module Host
+    Public ReadOnly Repo As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(Host).Assembly.Location), "..", "..", "..", ".."))
+    ''' <summary>The texts of the message boxes shown since the last Reset, in order.</summary>
+    Public Shown As New List(Of String)
+    Private answers As New Queue(Of DialogResult)
+    Private WithEvents boxTimer As Timer
+
+    ''' <summary>Closes every window, reseeds the registry, empties the event log and makes a new
+    ''' Windows folder, which it returns.</summary>
+    Public Function Reset() As String
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            f.Dispose()
+        Next
+        Shown.Clear()
+        answers.Clear()
+        For Each root As RegistryKey In {Registry.LocalMachine, Registry.ClassesRoot, Registry.CurrentUser}
+            For Each name As String In root.GetSubKeyNames()
+                root.DeleteSubKeyTree(name)
+            Next
+            Dim seed As String = Path.Combine(Repo, "stubs", "registry", root.Name.Replace("HKEY_", "").Replace("LOCAL_MACHINE", "LocalMachine").Replace("CLASSES_ROOT", "ClassesRoot").Replace("CURRENT_USER", "CurrentUser"))
+            For Each file As String In Directory.GetFiles(seed, "values.xml", SearchOption.AllDirectories)
+                Dim key As RegistryKey = root.CreateSubKey(Path.GetDirectoryName(file).Substring(seed.Length + 1).Replace("/", "\"))
+                Dim doc As New XmlDocument
+                doc.Load(file)
+                For Each v As XmlElement In doc.DocumentElement.ChildNodes.OfType(Of XmlElement)()
+                    Select Case v.GetAttribute("type")
+                        Case "int" : key.SetValue(v.GetAttribute("name"), CInt(v.InnerText), RegistryValueKind.DWord)
+                        Case "bytearray" : key.SetValue(v.GetAttribute("name"), Convert.FromBase64String(v.InnerText), RegistryValueKind.Binary)
+                        Case Else : key.SetValue(v.GetAttribute("name"), v.InnerText, RegistryValueKind.String)
+                    End Select
+                Next
+                key.Close()
+            Next
+        Next
+        Dim log As String = EventLogDir()
+        If Directory.Exists(log) Then Directory.Delete(log, True)
+        Dim windir As String = Path.Combine(Path.GetTempPath(), "ws2003-windir-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(windir)
+        Environment.SetEnvironmentVariable("windir", windir)
+        Return windir
+    End Function
+
+    Public Function EventLogDir() As String
+        Return Environment.GetEnvironmentVariable("MONO_EVENTLOG_TYPE").Substring("local:".Length)
+    End Function
+
+    ''' <summary>The text of every event-log entry written since the last Reset.</summary>
+    Public Function LogEntries() As String()
+        If Not Directory.Exists(EventLogDir()) Then Return New String() {}
+        Return Directory.GetFiles(EventLogDir(), "*.log", SearchOption.AllDirectories).Select(Function(f) File.ReadAllText(f)).ToArray()
+    End Function
+
+    ''' <summary>Answers the next message boxes, in order, with these results; a box beyond them
+    ''' gets OK. Each box's text is added to Shown.</summary>
+    Public Sub Answer(ByVal ParamArray results() As DialogResult)
+        For Each r As DialogResult In results
+            answers.Enqueue(r)
+        Next
+        If boxTimer Is Nothing Then boxTimer = New Timer With {.Interval = 50}
+        boxTimer.Start()
+    End Sub
+
+    Private Sub boxTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles boxTimer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                Shown.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
+                f.DialogResult = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Clicks a control the way the user does, raising its Click event.</summary>
+    Public Sub Click(ByVal c As Control)
+        c.GetType().GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, New Object() {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The form of this type that is open, or Nothing.</summary>
+    Public Function OpenForm(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
+    End Function
+End Module

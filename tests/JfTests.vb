@@ -1,0 +1,72 @@
+''' <summary>系统减肥 on a Windows folder that each test makes. Environment.SystemDirectory is ""
+''' here, so every load reports its error and the system-directory items count as gone.</summary>
+Public Class JfTests
+    Implements IDisposable
+    Private ReadOnly windir As String
+
+    Public Sub New()
+        windir = Host.Reset()
+        Directory.CreateDirectory(Path.Combine(windir, "Driver Cache", "i386"))
+        File.WriteAllText(Path.Combine(windir, "Driver Cache", "i386", "driver.cab"), "cab")
+        Directory.CreateDirectory(Path.Combine(windir, "Fonts"))
+        File.WriteAllText(Path.Combine(windir, "Fonts", "simhei.ttf"), "font")
+        File.WriteAllText(Path.Combine(windir, "Fonts", "batang.ttc"), "font")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Host.Reset()
+    End Sub
+
+    Private Function Open() As frmJf
+        Dim main As New frmMain
+        main.Show()
+        Host.Answer(DialogResult.OK)
+        Host.Click(main.picJF)
+        Return Host.OpenForm(Of frmJf)()
+    End Function
+
+    <Fact>
+    Public Sub ItemsWhoseFilesAreGoneLoadCheckedAndDisabled()
+        Dim jf As frmJf = Open()
+        Assert.True(IsfrmJfAct)
+        For Each gone As CheckBox In {jf.CheckBox2, jf.CheckBox3, jf.CheckBox4, jf.CheckBox6}
+            Assert.True(gone.Checked And Not gone.Enabled, gone.Text)
+        Next
+        For Each there As CheckBox In {jf.CheckBox1, jf.CheckBox7}
+            Assert.True(there.Enabled And Not there.Checked, there.Text)
+        Next
+        Assert.Equal("Windows系统所在的分区", jf.Label2.Text)
+        Assert.Contains(Host.LogEntries(), Function(t) t.Contains("成功启动系统减肥实用程序。"))
+    End Sub
+
+    <Fact>
+    Public Sub ActDeletesChosenItemsLogsAndReloads()
+        Dim jf As frmJf = Open()
+        jf.CheckBox1.Checked = True
+        jf.CheckBox7.Checked = True
+        Host.Answer(DialogResult.Yes, DialogResult.OK)
+        jf.butAct.PerformClick()
+        Assert.StartsWith("您真的要减肥么？", Host.Shown(1))
+        Assert.False(File.Exists(Path.Combine(windir, "Driver Cache", "i386", "driver.cab")))
+        Assert.Empty(Directory.GetFiles(Path.Combine(windir, "Fonts")))
+        Dim log As String() = Host.LogEntries()
+        Assert.Contains(log, Function(t) t.Contains("成功的删除了驱动程序备份文件"))
+        Assert.Contains(log, Function(t) t.Contains("成功的删除系统自带的字体文件2个"))
+        Assert.True(jf.CheckBox1.Checked And Not jf.CheckBox1.Enabled)
+        Assert.True(jf.CheckBox7.Checked And Not jf.CheckBox7.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ActWithNothingChosenSaysSoAndDeletesNothing()
+        Dim jf As frmJf = Open()
+        ' The items that are gone on this host load ticked; untick them, as on a host that has them.
+        For Each item As CheckBox In jf.GroupBox1.Controls.OfType(Of CheckBox)()
+            item.Checked = False
+        Next
+        Host.Answer(DialogResult.OK)
+        jf.butAct.PerformClick()
+        Assert.Equal("对不起！您没有选择任何要减肥的项目！", Host.Shown.Last())
+        Assert.True(File.Exists(Path.Combine(windir, "Driver Cache", "i386", "driver.cab")))
+        Assert.Equal(2, Directory.GetFiles(Path.Combine(windir, "Fonts")).Length)
+    End Sub
+End Class
