@@ -14,5 +14,6 @@ export MONO_REGISTRY_PATH="$state/registry"
 export HOME="$state/home"
 export MONO_EVENTLOG_TYPE="local:$state/eventlog"
 export windir="$state/windows"
-export PATH="$here/stubs/bin:$PATH"
+# The stand-in Windows programs (stubs/programs) are on PATH and note each start here.
+export PATH="$here/stubs/bin:$PATH" WS2003_STARTED="$state/started.log"
 exec mono "$here/src/bin/Debug/net48/WindowsServer2003.exe" "$@"

@@ -3,14 +3,15 @@
 set -e
 here=$(cd "$(dirname "$0")" && pwd)
 dotnet build "$here/tests/WindowsServer2003.Tests.vbproj"
-runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net452)/xunit.console.exe
+# The runner is copied beside the tests, so that Application.StartupPath is the tests' folder.
+cp -r ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net452/. "$here/tests/bin/Debug/net48/"
 state=$(mktemp -d)
 mkdir -p "$state/registry" "$state/home" "$state/eventlog"
 export MONO_IOMAP=all MONO_REGISTRY_PATH="$state/registry" HOME="$state/home" MONO_EVENTLOG_TYPE="local:$state/eventlog"
-export PATH="$here/stubs/bin:$PATH"
+export PATH="$here/stubs/bin:$PATH" WS2003_STARTED="$state/started.log"
 cd "$here/tests/bin/Debug/net48"
 set +e
-xvfb-run -a -s "-screen 0 1024x768x24" mono "$runner" WindowsServer2003.Tests.dll -parallel none -noshadow "$@" | tee "$state/out.txt"
+xvfb-run -a -s "-screen 0 1024x768x24" mono xunit.console.exe WindowsServer2003.Tests.dll -parallel none -noshadow "$@" | tee "$state/out.txt"
 rc=${PIPESTATUS[0]}
 # The plain closing line: N passed, N failed.
 grep -oP 'Total: \K\d+, Errors: \d+, Failed: \d+' "$state/out.txt" | awk -F', ' '{split($2,e,": "); split($3,f,": "); print $1-e[2]-f[2] " passed, " e[2]+f[2] " failed"}'

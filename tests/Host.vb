@@ -48,6 +48,7 @@ Module Host
         Dim windir As String = Path.Combine(Path.GetTempPath(), "ws2003-windir-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(windir)
         Environment.SetEnvironmentVariable("windir", windir)
+        File.Delete(Environment.GetEnvironmentVariable("WS2003_STARTED"))
         Return windir
     End Function
 
@@ -89,5 +90,35 @@ Module Host
     ''' <summary>The form of this type that is open, or Nothing.</summary>
     Public Function OpenForm(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
+    End Function
+    ''' <summary>Starts the main menu (or takes the open one), clicks a tile and returns the
+    ''' window of this type that is then open.</summary>
+    Public Function OpenFromMenu(Of T As Form)(ByVal tile As Func(Of frmMain, PictureBox)) As T
+        Dim main As frmMain = OpenForm(Of frmMain)()
+        If main Is Nothing Then
+            main = New frmMain
+            main.Show()
+        End If
+        Click(tile(main))
+        Return OpenForm(Of T)()
+    End Function
+
+    Public Function ReadValue(ByVal key As RegistryKey, ByVal subkey As String, ByVal name As String) As Object
+        Using k As RegistryKey = key.OpenSubKey(subkey)
+            Return k.GetValue(name)
+        End Using
+    End Function
+End Module
+
+Module Programs
+    ''' <summary>Waits up to ten seconds for a stand-in program to note that it was started with
+    ''' this line (stubs/programs), and tells whether it was.</summary>
+    Public Function Started(ByVal line As String) As Boolean
+        Dim log As String = Environment.GetEnvironmentVariable("WS2003_STARTED")
+        For i As Integer = 1 To 100
+            If File.Exists(log) AndAlso File.ReadAllLines(log).Contains(line) Then Return True
+            Threading.Thread.Sleep(100)
+        Next
+        Return False
     End Function
 End Module

@@ -1,0 +1,136 @@
+Imports Microsoft.Win32
+
+''' <summary>个性设置 (frmASet) on a fresh host: its four tabs load, save and load back.</summary>
+Public Class ASetTests
+    Implements IDisposable
+    Private ReadOnly windir As String
+
+    Public Sub New()
+        windir = Host.Reset()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Host.Reset()
+        ' SystemDirectory is "" here, so the code's "\oeminfo.ini" and "\oemlogo.bmp" are in /.
+        File.Delete("/oeminfo.ini")
+        File.Delete("/oemlogo.bmp")
+    End Sub
+
+    Private tab As Func(Of frmASet, TabPage)
+
+    ''' <summary>Opens the window from the menu on this test's tab.</summary>
+    Private Function Open() As frmASet
+        Dim aset As frmASet = Host.OpenFromMenu(Of frmASet)(Function(m) m.picASet)
+        aset.TabControl1.SelectedTab = tab(aset)
+        Return aset
+    End Function
+
+    Private Function Reopen(ByVal aset As frmASet) As frmASet
+        aset.Close()
+        Assert.False(IsASetAct)
+        Return Open()
+    End Function
+
+    <Fact>
+    Public Sub ConsoleBannerSavesToMeCmdAndLoadsBack()
+        tab = Function(f) f.tapCmd
+        Dim aset As frmASet = Open()
+        Assert.True(IsASetAct)
+        Assert.StartsWith("Windows Server 2003 示例工作室专用版", aset.TxtCmd.Text)
+        Assert.False(aset.CheckBox1.Checked)
+        aset.butCmdClear.PerformClick()
+        Assert.Equal("", aset.TxtCmd.Text)
+        aset.TxtCmd.Text = "欢迎 光临" & vbCrLf & "" & vbCrLf & "用户："
+        aset.cmbCMD.SelectedItem = "%username%"
+        aset.butCmdInsert.PerformClick()
+        Assert.EndsWith("用户：%username%", aset.TxtCmd.Text)
+        Host.Answer(DialogResult.Yes)
+        aset.butCmdSave.PerformClick()
+        Assert.Equal("@echo off" & vbCrLf & "cls" & vbCrLf & "echo 欢迎 光临" & vbCrLf & "echo 用户：%username%" & vbCrLf & "@echo on",
+                     File.ReadAllText(Path.Combine(windir, "me.cmd")))
+        Assert.Equal("%systemroot%\me.cmd", Host.ReadValue(Registry.LocalMachine, "SOFTWARE\Microsoft\Command Processor", "AutoRun"))
+        aset = Reopen(aset)
+        Assert.Equal("欢迎 光临" & vbCrLf & "用户：%username%" & vbCrLf, aset.TxtCmd.Text)
+        Assert.True(aset.CheckBox1.Checked)
+        aset.butCmdPv.PerformClick()
+        Assert.True(Programs.Started("cmd.exe"))
+    End Sub
+
+    <Fact>
+    Public Sub LogonNoticeSavesAndLoadsBack()
+        tab = Function(f) f.tapLogon
+        Dim aset As frmASet = Open()
+        aset.txtLogon.Text = "仅限授权用户"
+        aset.txtCaption.Text = "注意"
+        aset.txtLoInfo.Text = "本机受到监控"
+        Host.Answer(DialogResult.OK)
+        aset.butLogonSave.PerformClick()
+        Const winlogon As String = "SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winlogon"
+        Assert.Equal("仅限授权用户", Host.ReadValue(Registry.LocalMachine, winlogon, "Logonprompt"))
+        Assert.Equal("注意", Host.ReadValue(Registry.LocalMachine, winlogon, "LegalNoticeCaption"))
+        Assert.Equal("本机受到监控", Host.ReadValue(Registry.LocalMachine, winlogon, "LegalNoticeText"))
+        aset = Reopen(aset)
+        Assert.Equal({"仅限授权用户", "注意", "本机受到监控"}, {aset.txtLogon.Text, aset.txtCaption.Text, aset.txtLoInfo.Text})
+    End Sub
+
+    <Fact>
+    Public Sub OemWithARequiredFieldEmptyWarnsAndWritesNothing()
+        tab = Function(f) f.tapOem
+        Dim aset As frmASet = Open()
+        Assert.Equal("Microsoft Windows Server 2003", aset.txtOEMSys.Text)
+        aset.txtOemUser.Text = "新用户"
+        aset.txtOemLk.Text = " "
+        Host.Answer(DialogResult.OK)
+        aset.butOemSave.PerformClick()
+        Assert.StartsWith("对不起！[系统]和[注册到]下面的对话框必须填入一些信息！", Host.Shown.Single())
+        Assert.Equal("Administrator", Host.ReadValue(Registry.LocalMachine, "SOFTWARE\Microsoft\Windows NT\CurrentVersion", "RegisteredOwner"))
+        Assert.False(File.Exists("/oeminfo.ini"))
+    End Sub
+
+    <Fact>
+    Public Sub OemSavesRegistryAndOemInfoAndLoadsFiveSupportLinesBack()
+        tab = Function(f) f.tapOem
+        Dim aset As frmASet = Open()
+        Assert.Equal("请输入OEM厂商名称", aset.txtOem.Text)
+        aset.txtOEMSys.Text = "示例服务器"
+        aset.txtOemUser.Text = "张三"
+        aset.txtOemORG.Text = "示例公司"
+        aset.txtOemLk.Text = "12345-OEM"
+        aset.txtOem.Text = "型号一"
+        aset.txtOemAdd.Text = "示例制造"
+        aset.txtOemInfo.Text = String.Join(vbCrLf, {"s1", "", "s3", "s4", "s5", "s6", "s7"})
+        Host.Answer(DialogResult.OK)
+        aset.butOemSave.PerformClick()
+        Assert.Equal("您的OEM设置信息保存成功！您可以点击[预览]按钮看效果！", Host.Shown.Single())
+        Assert.Equal("12345-OEM", Host.ReadValue(Registry.LocalMachine, "SOFTWARE\Microsoft\Windows NT\CurrentVersion", "ProductId"))
+        Dim ini As String() = File.ReadAllLines("/oeminfo.ini")
+        Assert.Equal({"[General]", "Model=型号一", "Manufacturer=示例制造", "[Support Information]",
+                      "Line1=s1", "Line3=s3", "Line4=s4", "Line5=s5", "Line6=s6", "Line7=s7"}, ini)
+        aset = Reopen(aset)
+        Assert.Equal({"示例服务器", "张三", "示例公司", "12345-OEM", "型号一", "示例制造"},
+                     {aset.txtOEMSys.Text, aset.txtOemUser.Text, aset.txtOemORG.Text, aset.txtOemLk.Text, aset.txtOem.Text, aset.txtOemAdd.Text})
+        Assert.Equal("s1" & vbCrLf & "s3" & vbCrLf & "s4" & vbCrLf & "s5" & vbCrLf, aset.txtOemInfo.Text)
+        aset.butOemV.PerformClick()
+        Assert.True(Programs.Started("rundll32.exe shell32.dll,Control_RunDLLAsUser sysdm.cpl"))
+    End Sub
+
+    <Fact>
+    Public Sub DesktopShowsChosenFolderAndSavesTheThreeBoxes()
+        tab = Function(f) f.TapDesk
+        Dim aset As frmASet = Open()
+        aset.lstDesk.SelectedItem = "系统安装路径"
+        Assert.Equal("D:\", aset.txtDeskDir.Text)
+        aset.LinkLabel1.GetType().GetMethod("OnLinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(aset.LinkLabel1, {New LinkLabelLinkClickedEventArgs(aset.LinkLabel1.Links(0))})
+        Assert.True(Programs.Started("explorer.exe D:\"))
+        Assert.False(aset.CheckBox2.Checked Or aset.CheckBox3.Checked Or aset.CheckBox4.Checked)
+        aset.CheckBox2.Checked = True
+        aset.CheckBox3.Checked = True
+        aset.CheckBox4.Checked = True
+        aset.ButEditSave.PerformClick()
+        Assert.Null(Host.ReadValue(Registry.ClassesRoot, "lnkfile", "IsShortcut"))
+        Assert.Equal(New Byte() {0, 0, 0, 0}, Host.ReadValue(Registry.CurrentUser, "Software\Microsoft\Windows\CurrentVersion\Explorer", "link"))
+        Assert.Equal(1, Host.ReadValue(Registry.CurrentUser, "Control Panel\Desktop", "PaintDesktopVersion"))
+        aset = Reopen(aset)
+        Assert.True(aset.CheckBox2.Checked And aset.CheckBox3.Checked And aset.CheckBox4.Checked)
+    End Sub
+End Class
