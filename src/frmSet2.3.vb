@@ -4,7 +4,7 @@ Imports System.ServiceProcess
 Partial Public Class frmSet2
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmSet2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmSet2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Set while this form is open and cleared again in frmSet2_Closing.
         IsfrmSet2ACT = True
         Me.Text = "手动设置---Windows Server 2003设置工具"
@@ -237,7 +237,7 @@ Partial Public Class frmSet2
         temp = Nothing
     End Sub
 
-    Private Sub frmSet2_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub frmSet2_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         IsfrmSet2ACT = False
     End Sub
 
@@ -245,7 +245,7 @@ Partial Public Class frmSet2
     ''' Each ticked box writes its "on" value and each unticked box writes the opposite, so every
     ''' value handled here is overwritten on save.
     ''' </summary>
-    Private Sub btnS2pSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnS2pSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnS2pSave.Click
         On Error Resume Next
         prbSet2.Visible = True
         prbSet2.Value = 1
@@ -317,6 +317,11 @@ Partial Public Class frmSet2
             SaveReg("", "SOFTWARE\Microsoft\Windows NT\CurrentVersion\AeDebug", "Auto", "1")
         End If
         prbSet2.Value += 83.3
+        If CheckBox32.Checked = True Then
+            SaveReg("CurrentUser", "Software\Microsoft\Internet Explorer\Main", "Play_Animations", "yes")
+        Else
+            SaveReg("CurrentUser", "Software\Microsoft\Internet Explorer\Main", "Play_Animations", "no")
+        End If
         prbSet2.Value += 83.3
         Dim CountNumber As Integer
         For CountNumber = 0 To 80
@@ -329,7 +334,7 @@ Partial Public Class frmSet2
     ''' Applies the recommended preset by ticking boxes only. Nothing is written to the registry
     ''' until Save is pressed.
     ''' </summary>
-    Private Sub btnS2pTJ_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnS2pTJ_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnS2pTJ.Click
         prbSet2.Value = 0
         prbSet2.Visible = True
         Dim CountN As Integer
@@ -365,7 +370,7 @@ Partial Public Class frmSet2
         prbSet2.Visible = False
     End Sub
 
-    Private Sub trbIcon_Scroll(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub trbIcon_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trbIcon.Scroll
         Label4.Text = "桌面图标缓存，当前设置为" & trbIcon.Value & "KB"
         ' 8192 is the value the label marks as recommended.
         If trbIcon.Value = 8192 Then

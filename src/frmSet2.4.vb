@@ -92,12 +92,12 @@ Partial Public Class frmSet2
 		
 	End Sub
 	
-	Private Sub tapCS2p_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+	Private Sub tapCS2p_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles tapCS2p.Paint
 		
 		Dim OSV As String = Trim(Environment.OSVersion.ToString)
-		' Takes the 24th character of the version text; a string shorter than 24 characters throws
-		' here.
-		OSV = OSV.Substring(23, 1)
+		' Takes the 24th character of the version text; a string shorter than 24 characters gives
+		' "".
+		OSV = Mid(OSV, 24, 1)
 		
 		' Runs on every paint, so the notice is redrawn and the tab stays disabled while the
 		' condition holds.
@@ -387,11 +387,11 @@ Partial Public Class frmSet2
 		Me.Close()
 	End Sub
 	
-	Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 		Me.Close()
 	End Sub
 	
-	Private Sub btns2pCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub btns2pCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btns2pCancel.Click
 		Me.Close()
 	End Sub
 	
