@@ -11,7 +11,7 @@ export MONO_IOMAP=all MONO_REGISTRY_PATH="$state/registry" HOME="$state/home" MO
 export PATH="$here/stubs/bin:$PATH" WS2003_STARTED="$state/started.log"
 cd "$here/tests/bin/Debug/net48"
 set +e
-xvfb-run -a -s "-screen 0 1024x768x24" mono xunit.console.exe WindowsServer2003.Tests.dll -parallel none -noshadow "$@" | tee "$state/out.txt"
+xvfb-run -a -s "-screen 0 1024x768x24" mono xunit.console.exe WindowsServer2003.Tests.dll -parallel none -noshadow -noappdomain "$@" | tee "$state/out.txt"
 rc=${PIPESTATUS[0]}
 # The plain closing line: N passed, N failed.
 grep -oP 'Total: \K\d+, Errors: \d+, Failed: \d+' "$state/out.txt" | awk -F', ' '{split($2,e,": "); split($3,f,": "); print $1-e[2]-f[2] " passed, " e[2]+f[2] " failed"}'

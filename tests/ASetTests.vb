@@ -120,7 +120,7 @@ Public Class ASetTests
         Dim aset As frmASet = Open()
         aset.lstDesk.SelectedItem = "系统安装路径"
         Assert.Equal("D:\", aset.txtDeskDir.Text)
-        aset.LinkLabel1.GetType().GetMethod("OnLinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(aset.LinkLabel1, {New LinkLabelLinkClickedEventArgs(aset.LinkLabel1.Links(0))})
+        Host.ClickLink(aset.LinkLabel1)
         Assert.True(Programs.Started("explorer.exe D:\"))
         Assert.False(aset.CheckBox2.Checked Or aset.CheckBox3.Checked Or aset.CheckBox4.Checked)
         aset.CheckBox2.Checked = True

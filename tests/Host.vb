@@ -108,6 +108,17 @@ Module Host
             Return k.GetValue(name)
         End Using
     End Function
+    ''' <summary>Clicks a link label's first link, raising its LinkClicked event.</summary>
+    Public Sub ClickLink(ByVal link As LinkLabel)
+        link.GetType().GetMethod("OnLinkClicked", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(link, New Object() {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Confirms a file dialog with this file name, raising its FileOk event.</summary>
+    Public Sub ChooseFile(ByVal dialog As FileDialog, ByVal name As String)
+        dialog.FileName = name
+        dialog.GetType().GetMethod("OnFileOk", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(dialog, New Object() {New ComponentModel.CancelEventArgs()})
+    End Sub
 End Module
 
 Module Programs

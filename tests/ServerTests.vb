@@ -88,8 +88,7 @@ Public Class ServerTests
     Public Sub OutputWritesEveryListedService()
         Dim server As frmServer = Open()
         Dim file As String = Path.GetTempFileName()
-        server.sfdsvr.FileName = file
-        server.sfdsvr.GetType().GetMethod("OnFileOk", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(server.sfdsvr, {New ComponentModel.CancelEventArgs()})
+        Host.ChooseFile(server.sfdsvr, file)
         Dim text As String = IO.File.ReadAllText(file)
         IO.File.Delete(file)
         Assert.Contains("服务名称：alerter" & vbCrLf & "友好名称：Alerter" & vbCrLf & "服务状态：停止" & vbCrLf & "启动类型：禁用" & vbCrLf & "服务类型：Win32共享服务" & vbCrLf & "服务说明：Notifies selected users", text)

@@ -1,0 +1,87 @@
+''' <summary>进程线程 (FrmPro) on this machine's processes, with a process that each test starts.</summary>
+Public Class ProTests
+    Implements IDisposable
+    Private ReadOnly sleeper As Process
+    Private ReadOnly program As String
+
+    Public Sub New()
+        Host.Reset()
+        program = Path.Combine(Path.GetTempPath(), "ps" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        File.Copy("/bin/sleep", program, True)
+        sleeper = Process.Start(program, "60")
+        Threading.Thread.Sleep(200)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Host.Reset()
+        If Not sleeper.HasExited Then sleeper.Kill()
+        File.Delete(program)
+    End Sub
+
+    ''' <summary>Opens 进程线程 from the menu and chooses the test's process.</summary>
+    Private Function OpenOnSleeper() As FrmPro
+        Dim pro As FrmPro = Host.OpenFromMenu(Of FrmPro)(Function(m) m.picPro)
+        pro.lbPro.SelectedItem = sleeper.ProcessName
+        Return pro
+    End Function
+
+    <Fact>
+    Public Sub ListsProcessesAndShowsDetailsAndModules()
+        Dim pro As FrmPro = Host.OpenFromMenu(Of FrmPro)(Function(m) m.picPro)
+        Assert.True(IsFrmProAct)
+        Assert.Contains(sleeper.ProcessName, pro.lbPro.Items.Cast(Of String)())
+        Assert.Equal("本机目前进程数：" & pro.lbPro.Items.Count, pro.Label1.Text)
+        pro.lbPro.SelectedItem = sleeper.ProcessName
+        Assert.Equal("进程的唯一标识符：" & sleeper.Id, pro.lbMess.Items(2))
+        Assert.Equal("进程的文件名：" & program, pro.lbMess.Items(18))
+        Assert.NotEmpty(pro.lstMod.Items)
+        pro.lstMod.SelectedIndex = 0
+        Assert.Equal("模块文件名：" & sleeper.Modules(0).FileName, pro.lstModInfo.Items(0))
+        Host.ClickLink(pro.LinkLabel2)
+        Assert.True(Programs.Started("explorer.exe " & program))
+        Host.ClickLink(pro.LinkLabel3)
+        Assert.True(Programs.Started("explorer.exe " & sleeper.Modules(0).FileName))
+        Host.ClickLink(pro.LinkLabel1)
+        Assert.True(Programs.Started("taskmgr.exe"))
+    End Sub
+
+    <Fact>
+    Public Sub EndProcessOnlyAfterOk()
+        Dim pro As FrmPro = OpenOnSleeper()
+        Host.Answer(DialogResult.Cancel)
+        pro.Button2.PerformClick()
+        Assert.False(sleeper.WaitForExit(500))
+        Host.Answer(DialogResult.OK)
+        pro.Button2.PerformClick()
+        Assert.StartsWith("终止该进程可能会发生不可预料的事件！", Host.Shown.Last())
+        Assert.True(sleeper.WaitForExit(5000))
+        Assert.DoesNotContain(sleeper.ProcessName, pro.lbPro.Items.Cast(Of String)())
+    End Sub
+
+    <Fact>
+    Public Sub NewTaskStartsTheChosenProgramAndRefreshReloads()
+        Dim pro As FrmPro = Host.OpenFromMenu(Of FrmPro)(Function(m) m.picPro)
+        Host.ChooseFile(pro.ofdPro, Path.Combine(Host.Repo, "stubs", "bin", "cmd.exe"))
+        Assert.True(Programs.Started("cmd.exe"))
+        Assert.Contains(sleeper.ProcessName, pro.lbPro.Items.Cast(Of String)())
+        If Not sleeper.HasExited Then sleeper.Kill()
+        sleeper.WaitForExit()
+        pro.Button3.PerformClick()
+        Assert.DoesNotContain(sleeper.ProcessName, pro.lbPro.Items.Cast(Of String)())
+        Assert.Equal("本机目前进程数：" & pro.lbPro.Items.Count, pro.Label1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub OutputWritesTheDetailsOrAsksForAProcess()
+        Dim pro As FrmPro = Host.OpenFromMenu(Of FrmPro)(Function(m) m.picPro)
+        Host.Answer(DialogResult.OK)
+        Host.ClickLink(pro.LinkLabel4)
+        Assert.Equal("对不起！请您先选择一个进程！", Host.Shown.Single())
+        pro.lbPro.SelectedItem = sleeper.ProcessName
+        Dim file As String = Path.GetTempFileName()
+        Host.ChooseFile(pro.sfdSave, file)
+        Dim expected As String = String.Concat(pro.lbMess.Items.Cast(Of String)().Select(Function(l) l & vbCrLf))
+        Assert.Equal(expected, IO.File.ReadAllText(file))
+        IO.File.Delete(file)
+    End Sub
+End Class
