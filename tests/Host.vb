@@ -22,6 +22,10 @@ Module Host
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
             f.Dispose()
         Next
+        ' The forms' fonts and brushes are freed here, while this thread waits: libgdiplus frees
+        ' them unsafely when the finalizer runs beside drawing.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Shown.Clear()
         answers.Clear()
         For Each root As RegistryKey In {Registry.LocalMachine, Registry.ClassesRoot, Registry.CurrentUser}
@@ -123,11 +127,15 @@ End Module
 
 Module Programs
     ''' <summary>Waits up to ten seconds for a stand-in program to note that it was started with
-    ''' this line (stubs/programs), and tells whether it was.</summary>
+    ''' this line (stubs/programs), and tells whether it was. The notes are then cleared, so that
+    ''' the next start is awaited on its own.</summary>
     Public Function Started(ByVal line As String) As Boolean
         Dim log As String = Environment.GetEnvironmentVariable("WS2003_STARTED")
         For i As Integer = 1 To 100
-            If File.Exists(log) AndAlso File.ReadAllLines(log).Contains(line) Then Return True
+            If File.Exists(log) AndAlso File.ReadAllLines(log).Contains(line) Then
+                File.Delete(log)
+                Return True
+            End If
             Threading.Thread.Sleep(100)
         Next
         Return False
