@@ -2,39 +2,32 @@ Imports Microsoft.Win32
 
 ''' <summary>个性设置 (frmASet) on a fresh host: its four tabs load, save and load back.</summary>
 Public Class ASetTests
-    Implements IDisposable
-    Private ReadOnly windir As String
+    Inherits HostTest
 
-    Public Sub New()
-        windir = Host.Reset()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Host.Reset()
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         ' SystemDirectory is "" here, so the code's "\oeminfo.ini" and "\oemlogo.bmp" are in /.
         File.Delete("/oeminfo.ini")
         File.Delete("/oemlogo.bmp")
     End Sub
 
-    Private tab As Func(Of frmASet, TabPage)
-
-    ''' <summary>Opens the window from the menu on this test's tab.</summary>
-    Private Function Open() As frmASet
+    ''' <summary>Opens the window from the menu on the given tab.</summary>
+    Private Shared Function Open(ByVal tab As Func(Of frmASet, TabPage)) As frmASet
         Dim aset As frmASet = Host.OpenFromMenu(Of frmASet)(Function(m) m.picASet)
         aset.TabControl1.SelectedTab = tab(aset)
         Return aset
     End Function
 
-    Private Function Reopen(ByVal aset As frmASet) As frmASet
+    Private Shared Function Reopen(ByVal aset As frmASet, ByVal tab As Func(Of frmASet, TabPage)) As frmASet
         aset.Close()
         Assert.False(IsASetAct)
-        Return Open()
+        Return Open(tab)
     End Function
 
     <Fact>
     Public Sub ConsoleBannerSavesToMeCmdAndLoadsBack()
-        tab = Function(f) f.tapCmd
-        Dim aset As frmASet = Open()
+        Dim tab As Func(Of frmASet, TabPage) = Function(f) f.tapCmd
+        Dim aset As frmASet = Open(tab)
         Assert.True(IsASetAct)
         Assert.StartsWith("Windows Server 2003 示例工作室专用版", aset.TxtCmd.Text)
         Assert.False(aset.CheckBox1.Checked)
@@ -49,7 +42,7 @@ Public Class ASetTests
         Assert.Equal("@echo off" & vbCrLf & "cls" & vbCrLf & "echo 欢迎 光临" & vbCrLf & "echo 用户：%username%" & vbCrLf & "@echo on",
                      File.ReadAllText(Path.Combine(windir, "me.cmd")))
         Assert.Equal("%systemroot%\me.cmd", Host.ReadValue(Registry.LocalMachine, "SOFTWARE\Microsoft\Command Processor", "AutoRun"))
-        aset = Reopen(aset)
+        aset = Reopen(aset, tab)
         Assert.Equal("欢迎 光临" & vbCrLf & "用户：%username%" & vbCrLf, aset.TxtCmd.Text)
         Assert.True(aset.CheckBox1.Checked)
         aset.butCmdPv.PerformClick()
@@ -58,8 +51,8 @@ Public Class ASetTests
 
     <Fact>
     Public Sub LogonNoticeSavesAndLoadsBack()
-        tab = Function(f) f.tapLogon
-        Dim aset As frmASet = Open()
+        Dim tab As Func(Of frmASet, TabPage) = Function(f) f.tapLogon
+        Dim aset As frmASet = Open(tab)
         aset.txtLogon.Text = "仅限授权用户"
         aset.txtCaption.Text = "注意"
         aset.txtLoInfo.Text = "本机受到监控"
@@ -69,14 +62,14 @@ Public Class ASetTests
         Assert.Equal("仅限授权用户", Host.ReadValue(Registry.LocalMachine, winlogon, "Logonprompt"))
         Assert.Equal("注意", Host.ReadValue(Registry.LocalMachine, winlogon, "LegalNoticeCaption"))
         Assert.Equal("本机受到监控", Host.ReadValue(Registry.LocalMachine, winlogon, "LegalNoticeText"))
-        aset = Reopen(aset)
+        aset = Reopen(aset, tab)
         Assert.Equal({"仅限授权用户", "注意", "本机受到监控"}, {aset.txtLogon.Text, aset.txtCaption.Text, aset.txtLoInfo.Text})
     End Sub
 
     <Fact>
     Public Sub OemWithARequiredFieldEmptyWarnsAndWritesNothing()
-        tab = Function(f) f.tapOem
-        Dim aset As frmASet = Open()
+        Dim tab As Func(Of frmASet, TabPage) = Function(f) f.tapOem
+        Dim aset As frmASet = Open(tab)
         Assert.Equal("Microsoft Windows Server 2003", aset.txtOEMSys.Text)
         aset.txtOemUser.Text = "新用户"
         aset.txtOemLk.Text = " "
@@ -89,8 +82,8 @@ Public Class ASetTests
 
     <Fact>
     Public Sub OemSavesRegistryAndOemInfoAndLoadsFiveSupportLinesBack()
-        tab = Function(f) f.tapOem
-        Dim aset As frmASet = Open()
+        Dim tab As Func(Of frmASet, TabPage) = Function(f) f.tapOem
+        Dim aset As frmASet = Open(tab)
         Assert.Equal("请输入OEM厂商名称", aset.txtOem.Text)
         aset.txtOEMSys.Text = "示例服务器"
         aset.txtOemUser.Text = "张三"
@@ -106,7 +99,7 @@ Public Class ASetTests
         Dim ini As String() = File.ReadAllLines("/oeminfo.ini")
         Assert.Equal({"[General]", "Model=型号一", "Manufacturer=示例制造", "[Support Information]",
                       "Line1=s1", "Line3=s3", "Line4=s4", "Line5=s5", "Line6=s6", "Line7=s7"}, ini)
-        aset = Reopen(aset)
+        aset = Reopen(aset, tab)
         Assert.Equal({"示例服务器", "张三", "示例公司", "12345-OEM", "型号一", "示例制造"},
                      {aset.txtOEMSys.Text, aset.txtOemUser.Text, aset.txtOemORG.Text, aset.txtOemLk.Text, aset.txtOem.Text, aset.txtOemAdd.Text})
         Assert.Equal("s1" & vbCrLf & "s3" & vbCrLf & "s4" & vbCrLf & "s5" & vbCrLf, aset.txtOemInfo.Text)
@@ -116,8 +109,8 @@ Public Class ASetTests
 
     <Fact>
     Public Sub DesktopShowsChosenFolderAndSavesTheThreeBoxes()
-        tab = Function(f) f.TapDesk
-        Dim aset As frmASet = Open()
+        Dim tab As Func(Of frmASet, TabPage) = Function(f) f.TapDesk
+        Dim aset As frmASet = Open(tab)
         aset.lstDesk.SelectedItem = "系统安装路径"
         Assert.Equal("D:\", aset.txtDeskDir.Text)
         Host.ClickLink(aset.LinkLabel1)
@@ -130,7 +123,7 @@ Public Class ASetTests
         Assert.Null(Host.ReadValue(Registry.ClassesRoot, "lnkfile", "IsShortcut"))
         Assert.Equal(New Byte() {0, 0, 0, 0}, Host.ReadValue(Registry.CurrentUser, "Software\Microsoft\Windows\CurrentVersion\Explorer", "link"))
         Assert.Equal(1, Host.ReadValue(Registry.CurrentUser, "Control Panel\Desktop", "PaintDesktopVersion"))
-        aset = Reopen(aset)
+        aset = Reopen(aset, tab)
         Assert.True(aset.CheckBox2.Checked And aset.CheckBox3.Checked And aset.CheckBox4.Checked)
     End Sub
 End Class

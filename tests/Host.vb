@@ -15,6 +15,10 @@ Module Host
     Public Shown As New List(Of String)
     Private answers As New Queue(Of DialogResult)
     Private WithEvents boxTimer As Timer
+    ''' <summary>The seed's folder for each registry root.</summary>
+    Private ReadOnly Hives As New Dictionary(Of String, RegistryKey) From {
+        {"LocalMachine", Registry.LocalMachine}, {"ClassesRoot", Registry.ClassesRoot}, {"CurrentUser", Registry.CurrentUser}}
+    Private windir As String
 
     ''' <summary>Closes every window, reseeds the registry, empties the event log and makes a new
     ''' Windows folder, which it returns.</summary>
@@ -28,11 +32,12 @@ Module Host
         GC.WaitForPendingFinalizers()
         Shown.Clear()
         answers.Clear()
-        For Each root As RegistryKey In {Registry.LocalMachine, Registry.ClassesRoot, Registry.CurrentUser}
+        For Each hive As KeyValuePair(Of String, RegistryKey) In Hives
+            Dim root As RegistryKey = hive.Value
             For Each name As String In root.GetSubKeyNames()
                 root.DeleteSubKeyTree(name)
             Next
-            Dim seed As String = Path.Combine(Repo, "stubs", "registry", root.Name.Replace("HKEY_", "").Replace("LOCAL_MACHINE", "LocalMachine").Replace("CLASSES_ROOT", "ClassesRoot").Replace("CURRENT_USER", "CurrentUser"))
+            Dim seed As String = Path.Combine(Repo, "stubs", "registry", hive.Key)
             For Each file As String In Directory.GetFiles(seed, "values.xml", SearchOption.AllDirectories)
                 Dim key As RegistryKey = root.CreateSubKey(Path.GetDirectoryName(file).Substring(seed.Length + 1).Replace("/", "\"))
                 Dim doc As New XmlDocument
@@ -49,7 +54,8 @@ Module Host
         Next
         Dim log As String = EventLogDir()
         If Directory.Exists(log) Then Directory.Delete(log, True)
-        Dim windir As String = Path.Combine(Path.GetTempPath(), "ws2003-windir-" & Guid.NewGuid().ToString("N"))
+        If windir IsNot Nothing AndAlso Directory.Exists(windir) Then Directory.Delete(windir, True)
+        windir = Path.Combine(Path.GetTempPath(), "ws2003-windir-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(windir)
         Environment.SetEnvironmentVariable("windir", windir)
         File.Delete(Environment.GetEnvironmentVariable("WS2003_STARTED"))
@@ -124,6 +130,17 @@ Module Host
         dialog.GetType().GetMethod("OnFileOk", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(dialog, New Object() {New ComponentModel.CancelEventArgs()})
     End Sub
 End Module
+
+''' <summary>A test on a fresh stand-in host: Host.Reset before the test and after it.</summary>
+Public MustInherit Class HostTest
+    Implements IDisposable
+    ''' <summary>The test's new Windows folder.</summary>
+    Protected ReadOnly windir As String = Host.Reset()
+
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        Host.Reset()
+    End Sub
+End Class
 
 Module Programs
     ''' <summary>Waits up to ten seconds for a stand-in program to note that it was started with

@@ -1,14 +1,6 @@
 ''' <summary>系统信息 (frmInfo) through the systeminfo stand-in on PATH.</summary>
 Public Class InfoTests
-    Implements IDisposable
-
-    Public Sub New()
-        Host.Reset()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Host.Reset()
-    End Sub
+    Inherits HostTest
 
     <Fact>
     Public Sub ShowsSystemInfoWithoutFirstAndLastLineAndWritesIt()

@@ -1,20 +1,14 @@
 ''' <summary>系统减肥 on a Windows folder that each test makes. Environment.SystemDirectory is ""
 ''' here, so every load reports its error and the system-directory items count as gone.</summary>
 Public Class JfTests
-    Implements IDisposable
-    Private ReadOnly windir As String
+    Inherits HostTest
 
     Public Sub New()
-        windir = Host.Reset()
         Directory.CreateDirectory(Path.Combine(windir, "Driver Cache", "i386"))
         File.WriteAllText(Path.Combine(windir, "Driver Cache", "i386", "driver.cab"), "cab")
         Directory.CreateDirectory(Path.Combine(windir, "Fonts"))
         File.WriteAllText(Path.Combine(windir, "Fonts", "simhei.ttf"), "font")
         File.WriteAllText(Path.Combine(windir, "Fonts", "batang.ttc"), "font")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Host.Reset()
     End Sub
 
     Private Function Open() As frmJf

@@ -1,13 +1,5 @@
 Public Class MainMenuTests
-    Implements IDisposable
-
-    Public Sub New()
-        Host.Reset()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Host.Reset()
-    End Sub
+    Inherits HostTest
 
     <Fact>
     Public Sub StartShowsTwelveTilesAndWritesWelcome()

@@ -1,19 +1,18 @@
 ''' <summary>进程线程 (FrmPro) on this machine's processes, with a process that each test starts.</summary>
 Public Class ProTests
-    Implements IDisposable
+    Inherits HostTest
     Private ReadOnly sleeper As Process
     Private ReadOnly program As String
 
     Public Sub New()
-        Host.Reset()
         program = Path.Combine(Path.GetTempPath(), "ps" & Guid.NewGuid().ToString("N").Substring(0, 8))
         File.Copy("/bin/sleep", program, True)
         sleeper = Process.Start(program, "60")
         Threading.Thread.Sleep(200)
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Host.Reset()
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         If Not sleeper.HasExited Then sleeper.Kill()
         File.Delete(program)
     End Sub

@@ -3,15 +3,7 @@ Imports Microsoft.Win32
 ''' <summary>系统服务 (frmServer) on the stand-in service control manager (stubs/ServiceProcess),
 ''' which lists the services seeded in the registry. Mono gives their key names in lowercase.</summary>
 Public Class ServerTests
-    Implements IDisposable
-
-    Public Sub New()
-        Host.Reset()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Host.Reset()
-    End Sub
+    Inherits HostTest
 
     Private Shared Function Open() As frmServer
         Return Host.OpenFromMenu(Of frmServer)(Function(m) m.picServ)

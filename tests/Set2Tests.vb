@@ -3,17 +3,9 @@ Imports Microsoft.Win32
 ''' <summary>手动设置 (frmSet2): each tab loads the seeded registry, 推荐 sets the recommended
 ''' state, 保存 writes the registry and a new window loads it back.</summary>
 Public Class Set2Tests
-    Implements IDisposable
+    Inherits HostTest
     Const Mem As String = "SYSTEM\CurrentControlSet\Control\Session Manager\Memory Management"
     Const NameSpaceKey As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer\RemoteComputer\NameSpace"
-
-    Public Sub New()
-        Host.Reset()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Host.Reset()
-    End Sub
 
     Private Shared Function LM(ByVal subkey As String, ByVal name As String) As Object
         Return Host.ReadValue(Registry.LocalMachine, subkey, name)
