@@ -120,13 +120,13 @@ int WritePrivateProfileStringA(const char *section, const char *key, const char 
             in_section = strcasecmp(name, section) == 0;
             if (in_section) sec_end = next;
         } else if (in_section) {
-            snprintf(copy, sizeof copy, "%.*s", (int)(eol - p), p);
+            /* The section ends after its last line that is not blank. */
+            if (*trim(copy)) sec_end = next;
             if (!have_key && key_value(copy, key)) {
                 have_key = 1;
                 key_start = (size_t)(p - text);
                 key_end = (size_t)(eol - text);
             }
-            if (*trim(copy) || strchr(copy, '=')) sec_end = next;
         }
         p = text + next;
     }
