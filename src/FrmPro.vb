@@ -26,7 +26,12 @@ Public Class FrmPro
 		' A name appears once per process, so a name shared by several processes appears several
 		' times.
 		For i = 0 To myProcesses.Length - 1
-			lbPro.Items.Add(myProcesses(i).ProcessName)
+			' A process that has ended since the list was taken has no name left to read and is
+			' passed over.
+			Try
+				lbPro.Items.Add(myProcesses(i).ProcessName)
+			Catch ex As InvalidOperationException
+			End Try
 		Next
 		' After the loop i equals the array length. With 3 processes i ends at 3, and with none
 		' the loop is skipped and i stays 0.

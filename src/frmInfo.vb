@@ -42,10 +42,19 @@ Public Class frmInfo
         procSysinfo.StartInfo.CreateNoWindow = True
         procSysinfo.Start()
 
-        Dim i As Integer, str As String
         ' ReadToEnd blocks until systeminfo closes its output, which is why this runs on its own
-        ' thread.
-        txtInfo.Text = procSysinfo.StandardOutput.ReadToEnd()
+        ' thread. The text box is set on the window's thread.
+        Try
+            txtInfo.Invoke(New Action(Of String)(AddressOf ShowInfo), procSysinfo.StandardOutput.ReadToEnd())
+        Catch ex As InvalidOperationException
+            ' The window was closed before systeminfo ended: there is no text box left to fill.
+        End Try
+    End Sub
+
+    ''' <summary>Shows systeminfo's output without its first and last line.</summary>
+    Private Sub ShowInfo(ByVal output As String)
+        Dim i As Integer, str As String
+        txtInfo.Text = output
         For i = 1 To txtInfo.Lines.Length - 2
             If i <> txtInfo.Lines.Length - 2 Then
                 str &= txtInfo.Lines(i) & vbCrLf
