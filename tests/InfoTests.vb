@@ -2,16 +2,22 @@
 Public Class InfoTests
     Inherits HostTest
 
-    <Fact>
-    Public Sub ShowsSystemInfoWithoutFirstAndLastLineAndWritesIt()
+    ''' <summary>Opens 系统信息 from the menu and waits for it to show systeminfo's lines: it reads
+    ''' them on a thread of its own and sets the text box on this one.</summary>
+    Private Shared Function OpenAndWait() As frmInfo
         Dim info As frmInfo = Host.OpenFromMenu(Of frmInfo)(Function(m) m.picInfo)
-        Assert.True(IsFrmInfoAct)
-        ' The window reads systeminfo on a thread of its own; the UI thread waits without pumping.
         For i As Integer = 1 To 200
             If info.txtInfo.Text.StartsWith("Host Name:") Then Exit For
             Threading.Thread.Sleep(50)
+            Application.DoEvents()
         Next
-        Threading.Thread.Sleep(200)
+        Return info
+    End Function
+
+    <Fact>
+    Public Sub ShowsSystemInfoWithoutFirstAndLastLineAndWritesIt()
+        Dim info As frmInfo = OpenAndWait()
+        Assert.True(IsFrmInfoAct)
         Dim lines As String() = info.txtInfo.Lines
         Assert.Equal(8, lines.Length)
         Assert.Equal("Host Name:                 " & Environment.MachineName, lines(0))
@@ -23,5 +29,12 @@ Public Class InfoTests
         IO.File.Delete(file)
         info.Button1.PerformClick()
         Assert.False(IsFrmInfoAct)
+    End Sub
+
+    <Fact>
+    Public Sub ClosedBeforeSysteminfoEndsOpensAgain()
+        ' Closed at once, before systeminfo has ended: its output then has no window to go to.
+        Host.OpenFromMenu(Of frmInfo)(Function(m) m.picInfo).Button1.PerformClick()
+        Assert.Equal(8, OpenAndWait().txtInfo.Lines.Length)
     End Sub
 End Class
