@@ -81,7 +81,7 @@ Public Class ASetTests
     End Sub
 
     <Fact>
-    Public Sub OemSavesRegistryAndOemInfoAndLoadsFiveSupportLinesBack()
+    Public Sub OemSavesRegistryOemInfoAndLogoAndLoadsThemBack()
         Dim tab As Func(Of frmASet, TabPage) = Function(f) f.tapOem
         Dim aset As frmASet = Open(tab)
         Assert.Equal("请输入OEM厂商名称", aset.txtOem.Text)
@@ -92,6 +92,11 @@ Public Class ASetTests
         aset.txtOem.Text = "型号一"
         aset.txtOemAdd.Text = "示例制造"
         aset.txtOemInfo.Text = String.Join(vbCrLf, {"s1", "", "s3", "s4", "s5", "s6", "s7"})
+        Dim logo As String = Path.Combine(windir, "logo.bmp")
+        Using picture As New Bitmap(7, 5)
+            picture.Save(logo, Imaging.ImageFormat.Bmp)
+        End Using
+        Host.ChooseFile(aset.ofdOem, logo)
         Host.Answer(DialogResult.OK)
         aset.butOemSave.PerformClick()
         Assert.Equal("您的OEM设置信息保存成功！您可以点击[预览]按钮看效果！", Host.Shown.Single())
@@ -103,6 +108,7 @@ Public Class ASetTests
         Assert.Equal({"示例服务器", "张三", "示例公司", "12345-OEM", "型号一", "示例制造"},
                      {aset.txtOEMSys.Text, aset.txtOemUser.Text, aset.txtOemORG.Text, aset.txtOemLk.Text, aset.txtOem.Text, aset.txtOemAdd.Text})
         Assert.Equal("s1" & vbCrLf & "s3" & vbCrLf & "s4" & vbCrLf & "s5" & vbCrLf, aset.txtOemInfo.Text)
+        Assert.Equal(New Size(7, 5), aset.PicOem.Image.Size)
         aset.butOemV.PerformClick()
         Assert.True(Programs.Started("rundll32.exe shell32.dll,Control_RunDLLAsUser sysdm.cpl"))
     End Sub

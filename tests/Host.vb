@@ -18,10 +18,11 @@ Module Host
     ''' <summary>The seed's folder for each registry root.</summary>
     Private ReadOnly Hives As New Dictionary(Of String, RegistryKey) From {
         {"LocalMachine", Registry.LocalMachine}, {"ClassesRoot", Registry.ClassesRoot}, {"CurrentUser", Registry.CurrentUser}}
-    Private windir As String
+    ''' <summary>The folder that holds the test's Windows folder and TEMP folder.</summary>
+    Private root As String
 
     ''' <summary>Closes every window, reseeds the registry, empties the event log and makes a new
-    ''' Windows folder, which it returns.</summary>
+    ''' Windows folder, which it returns, and a new TEMP folder.</summary>
     Public Function Reset() As String
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
             f.Dispose()
@@ -54,10 +55,14 @@ Module Host
         Next
         Dim log As String = EventLogDir()
         If Directory.Exists(log) Then Directory.Delete(log, True)
-        If windir IsNot Nothing AndAlso Directory.Exists(windir) Then Directory.Delete(windir, True)
-        windir = Path.Combine(Path.GetTempPath(), "ws2003-windir-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(windir)
+        If root IsNot Nothing AndAlso Directory.Exists(root) Then Directory.Delete(root, True)
+        root = Path.Combine(Path.GetTempPath(), "ws2003-host-" & Guid.NewGuid().ToString("N"))
+        Dim windir As String = Path.Combine(root, "windows")
+        ' As on Windows: msconfig in the Help Center's folder, and the user's TEMP folder.
+        Dim binaries As String = Directory.CreateDirectory(Path.Combine(windir, "PCHEALTH", "HELPCTR", "Binaries")).FullName
+        File.Copy(Path.Combine(Repo, "stubs", "bin", "msconfig.exe"), Path.Combine(binaries, "msconfig.exe"))
         Environment.SetEnvironmentVariable("windir", windir)
+        Environment.SetEnvironmentVariable("TEMP", Directory.CreateDirectory(Path.Combine(root, "temp")).FullName)
         File.Delete(Environment.GetEnvironmentVariable("WS2003_STARTED"))
         Return windir
     End Function

@@ -51,6 +51,23 @@ Public Class JfTests
     End Sub
 
     <Fact>
+    Public Sub TempFilesEmptiesPrefetchAndRegisteredPackagesAndKeepsThem()
+        Dim temp As String = Environment.GetEnvironmentVariable("TEMP")
+        For Each folder As String In {Path.Combine(windir, "Prefetch"), Path.Combine(windir, "RegisteredPackages"), temp}
+            Directory.CreateDirectory(folder)
+            File.WriteAllText(Path.Combine(folder, "file.tmp"), "x")
+        Next
+        Dim jf As frmJf = Open()
+        jf.CheckBox5.Checked = True
+        Host.Answer(DialogResult.Yes, DialogResult.OK)
+        jf.butAct.PerformClick()
+        Assert.Empty(Directory.GetFileSystemEntries(Path.Combine(windir, "Prefetch")))
+        Assert.Empty(Directory.GetFileSystemEntries(Path.Combine(windir, "RegisteredPackages")))
+        Assert.False(File.Exists(Path.Combine(temp, "file.tmp")))
+        Assert.Contains(Host.LogEntries(), Function(t) t.Contains("成功的清除了部分系统临时文件"))
+    End Sub
+
+    <Fact>
     Public Sub ActWithNothingChosenSaysSoAndDeletesNothing()
         Dim jf As frmJf = Open()
         ' The items that are gone on this host load ticked; untick them, as on a host that has them.

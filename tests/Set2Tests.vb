@@ -210,5 +210,7 @@ Public Class Set2Tests
         set2 = Reopen(set2, tab)
         Assert.Equal(expected, set2.trbBoot.Value)
         Assert.True(set2.CheckBox31.Checked)
+        Host.ClickLink(set2.LinkLabel4)
+        Assert.True(Programs.Started("msconfig.exe"))
     End Sub
 End Class
