@@ -205,9 +205,10 @@ JXL:
 	Private Sub butAct_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butAct.Click
 		On Error Resume Next
 		SaveReg("", "SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winlogon", "SFCDisable", -99)
-		If CheckBox1.Checked = False And CheckBox2.Checked = False And CheckBox3.Checked = False And _
-		   CheckBox4.Checked = False And CheckBox5.Checked = False And CheckBox6.Checked = False And _
-		   CheckBox7.Checked = False Then
+		' As below, a box counts as chosen only when it is both checked and enabled.
+		If Not (CheckBox1.Checked And CheckBox1.Enabled) And Not (CheckBox2.Checked And CheckBox2.Enabled) And Not (CheckBox3.Checked And CheckBox3.Enabled) And _
+		   Not (CheckBox4.Checked And CheckBox4.Enabled) And Not (CheckBox5.Checked And CheckBox5.Enabled) And Not (CheckBox6.Checked And CheckBox6.Enabled) And _
+		   Not (CheckBox7.Checked And CheckBox7.Enabled) Then
 			MessageBox.Show("对不起！您没有选择任何要减肥的项目！", "提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
 			Exit Sub
 		End If

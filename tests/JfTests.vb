@@ -69,11 +69,8 @@ Public Class JfTests
 
     <Fact>
     Public Sub ActWithNothingChosenSaysSoAndDeletesNothing()
+        ' The items that are gone load ticked and disabled; they do not count as chosen.
         Dim jf As frmJf = Open()
-        ' The items that are gone on this host load ticked; untick them, as on a host that has them.
-        For Each item As CheckBox In jf.GroupBox1.Controls.OfType(Of CheckBox)()
-            item.Checked = False
-        Next
         Host.Answer(DialogResult.OK)
         jf.butAct.PerformClick()
         Assert.Equal("对不起！您没有选择任何要减肥的项目！", Host.Shown.Last())
