@@ -200,7 +200,7 @@ Public Class frmServer
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         ' This preset writes value 4 (disabled) without asking for confirmation.
         SaveReg("", "System\CurrentControlSet\Services\Alerter", "Start", 4)
-        SaveReg("", "System\CurrentControlSet\Services\ERSvr", "Start", 4)
+        SaveReg("", "System\CurrentControlSet\Services\ERSvc", "Start", 4)
         SaveReg("", "System\CurrentControlSet\Services\CiSvc", "Start", 4)
         SaveReg("", "System\CurrentControlSet\Services\Messenger", "Start", 4)
         SaveReg("", "System\CurrentControlSet\Services\ose", "Start", 4)

@@ -69,11 +69,11 @@ Public Class ServerTests
     Public Sub RecommendDisablesTheSevenServices()
         Dim server As frmServer = Open()
         server.Button6.PerformClick()
-        For Each name As String In {"Alerter", "ERSvr", "CiSvc", "Messenger", "ose", "RemoteRegistry", "TlntSvr"}
+        For Each name As String In {"Alerter", "ERSvc", "CiSvc", "Messenger", "ose", "RemoteRegistry", "TlntSvr"}
             Assert.Equal(4, Start(name))
         Next
         Assert.Equal(2, Start("helpsvc"))
-        Assert.Equal("禁用", Cells(Row(server, "ersvr"))(3))
+        Assert.Equal("禁用", Cells(Row(server, "ersvc"))(3))
     End Sub
 
     <Fact>
