@@ -74,7 +74,7 @@ Public Class frmASet
             iFiles = FreeFile()
             FileOpen(iFiles, Environment.GetEnvironmentVariable("windir") & "\me.cmd", OpenMode.Input)
             Do While Not EOF(iFiles)
-                Input(iFiles, str1)
+                str1 = LineInput(iFiles)
                 ' The control lines that SaveCmd adds around the banner are dropped here, so only
                 ' the user's own text goes back into TxtCmd.
                 Select Case str1
