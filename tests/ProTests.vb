@@ -24,12 +24,19 @@ Public Class ProTests
         Return pro
     End Function
 
+    ''' <summary>The count line counts every process read, also one that ended while the list was
+    ''' filled and so is not listed.</summary>
+    Private Shared Sub AssertCountCoversList(ByVal pro As FrmPro)
+        Assert.StartsWith("本机目前进程数：", pro.Label1.Text)
+        Assert.InRange(CInt(pro.Label1.Text.Substring("本机目前进程数：".Length)), pro.lbPro.Items.Count, Integer.MaxValue)
+    End Sub
+
     <Fact>
     Public Sub ListsProcessesAndShowsDetailsAndModules()
         Dim pro As FrmPro = Host.OpenFromMenu(Of FrmPro)(Function(m) m.picPro)
         Assert.True(IsFrmProAct)
         Assert.Contains(sleeper.ProcessName, pro.lbPro.Items.Cast(Of String)())
-        Assert.Equal("本机目前进程数：" & pro.lbPro.Items.Count, pro.Label1.Text)
+        AssertCountCoversList(pro)
         pro.lbPro.SelectedItem = sleeper.ProcessName
         Assert.Equal("进程的唯一标识符：" & sleeper.Id, pro.lbMess.Items(2))
         Assert.Equal("进程的文件名：" & program, pro.lbMess.Items(18))
@@ -70,7 +77,7 @@ Public Class ProTests
         sleeper.WaitForExit()
         pro.Button3.PerformClick()
         Assert.DoesNotContain(sleeper.ProcessName, pro.lbPro.Items.Cast(Of String)())
-        Assert.Equal("本机目前进程数：" & pro.lbPro.Items.Count, pro.Label1.Text)
+        AssertCountCoversList(pro)
     End Sub
 
     <Fact>
