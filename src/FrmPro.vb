@@ -335,8 +335,9 @@ Public Class FrmPro
 	End Sub
 
 	Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
-		' An empty lbMess means no process has been selected since the form opened.
-		If lbMess.Items.Count = 0 Then
+		' Fewer than 19 lines means no process has been selected since the form opened, or the
+		' selected one's details were denied and only the access-denied line is left.
+		If lbMess.Items.Count < 19 Then
 			MessageBox.Show("请您先选择一个进程", "提示", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 			Exit Sub
 		End If
@@ -344,9 +345,9 @@ Public Class FrmPro
 		tmp = lbMess.Items.Item(18)
 		' "进程的文件名：" is 7 characters, so the rest of the line is the path.
 		tmp = tmp.Substring(7, tmp.Length - 7)
-		' The path is wrapped in quotes so a path with spaces stays one argument. With Wait set to
-		' False the call returns at once.
-		Shell("explorer.exe """ & tmp & """", AppWinStyle.MinimizedFocus, False)
+		' The path is wrapped in quotes so a path with spaces stays one argument; /select, opens
+		' its folder with the file selected. With Wait set to False the call returns at once.
+		Shell("explorer.exe /select,""" & tmp & """", AppWinStyle.MinimizedFocus, False)
 	End Sub
 
 	Private Sub LinkLabel3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
@@ -358,7 +359,7 @@ Public Class FrmPro
 		tmp = lstModInfo.Items.Item(0)
 		' "模块文件名：" is 6 characters, matching the line added first in lstMod_SelectedIndexChanged.
 		tmp = tmp.Substring(6, tmp.Length - 6)
-		Shell("explorer.exe """ & tmp & """", AppWinStyle.MinimizedFocus, False)
+		Shell("explorer.exe /select,""" & tmp & """", AppWinStyle.MinimizedFocus, False)
 	End Sub
 
 	Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked

@@ -44,11 +44,26 @@ Public Class ProTests
         pro.lstMod.SelectedIndex = 0
         Assert.Equal("模块文件名：" & sleeper.Modules(0).FileName, pro.lstModInfo.Items(0))
         Host.ClickLink(pro.LinkLabel2)
-        Assert.True(Programs.Started("explorer.exe " & program))
+        Assert.True(Programs.Started("explorer.exe /select," & program))
         Host.ClickLink(pro.LinkLabel3)
-        Assert.True(Programs.Started("explorer.exe " & sleeper.Modules(0).FileName))
+        Assert.True(Programs.Started("explorer.exe /select," & sleeper.Modules(0).FileName))
         Host.ClickLink(pro.LinkLabel1)
         Assert.True(Programs.Started("taskmgr.exe"))
+    End Sub
+
+    <Fact>
+    Public Sub FileLinkAsksForAProcessWhenDetailsAreDenied()
+        Dim pro As FrmPro = Host.OpenFromMenu(Of FrmPro)(Function(m) m.picPro)
+        Host.Answer(DialogResult.OK, DialogResult.OK)
+        Host.ClickLink(pro.LinkLabel2)
+        ' A process that has ended since the list was read: its details can no longer be had.
+        Dim name As String = sleeper.ProcessName
+        sleeper.Kill()
+        sleeper.WaitForExit()
+        pro.lbPro.SelectedItem = name
+        Assert.Equal({"无法获得该进程的信息，系统禁止访问该进程。"}, pro.lbMess.Items.Cast(Of String)().ToArray())
+        Host.ClickLink(pro.LinkLabel2)
+        Assert.Equal({"请您先选择一个进程", "请您先选择一个进程"}, Host.Shown.ToArray())
     End Sub
 
     <Fact>
