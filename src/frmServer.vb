@@ -48,6 +48,9 @@ Public Class frmServer
         prbSvr.Visible = True
 
         Dim I As Integer
+        ' Rows are filled by index, so they stay in the order added until the loop ends, and are
+        ' sorted by name after.
+        lv1.Sorting = SortOrder.None
         For I = 0 To serv.Length - 1
             '服务名
             lv1.Items.Add(serv(I).ServiceName)
@@ -102,6 +105,7 @@ Public Class frmServer
             '-------------------进度条
             prbSvr.Value += 1
         Next
+        lv1.Sorting = SortOrder.Ascending
         prbSvr.Visible = False
     End Sub
 

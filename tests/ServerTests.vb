@@ -42,6 +42,23 @@ Public Class ServerTests
     End Sub
 
     <Fact>
+    Public Sub DetailsStayWithTheirServiceWhereTheListSortsOtherwise()
+        ' Listed as "w-b", "wa"; the list view sorts by words, "wa" before "w-b".
+        For Each service As String() In {({"w-b", "4", "B service."}), ({"wa", "2", "A service."})}
+            Using key As RegistryKey = Registry.LocalMachine.CreateSubKey("SYSTEM\CurrentControlSet\Services\" & service(0))
+                key.SetValue("DisplayName", service(0))
+                key.SetValue("Type", 16)
+                key.SetValue("Start", CInt(service(1)))
+                key.SetValue("Description", service(2))
+            End Using
+        Next
+        Dim server As frmServer = Open()
+        Assert.Equal({"wa", "wa", "运行", "自动", "Win32程序", "A service."}, Cells(Row(server, "wa")))
+        Assert.Equal({"w-b", "w-b", "停止", "禁用", "Win32程序", "B service."}, Cells(Row(server, "w-b")))
+        Assert.Equal({"wa", "w-b"}, server.lv1.Items.Cast(Of ListViewItem)().Skip(11).Select(Function(i) i.Text).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub EnableAndDisableTheCheckedServices()
         Dim server As frmServer = Open()
         Host.Answer(DialogResult.OK, DialogResult.OK)

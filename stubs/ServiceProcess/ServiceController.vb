@@ -101,8 +101,9 @@ Namespace System.ServiceProcess
             Dim found As New Generic.List(Of ServiceController)
             Using services As RegistryKey = Registry.LocalMachine.OpenSubKey(ServicesKey)
                 Dim names As String() = services.GetSubKeyNames()
-                ' In name order, as Windows lists them.
-                Array.Sort(names, StringComparer.CurrentCultureIgnoreCase)
+                ' In the order Windows lists them, that of the registry's subkeys: by character
+                ' code, ignoring case ("a-c" before "ab").
+                Array.Sort(names, StringComparer.OrdinalIgnoreCase)
                 For Each subkey As String In names
                     Dim sc As New ServiceController(subkey)
                     If (sc.ServiceType And types) <> 0 Then found.Add(sc)
