@@ -204,7 +204,6 @@ JXL:
 
 	Private Sub butAct_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butAct.Click
 		On Error Resume Next
-		SaveReg("", "SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winlogon", "SFCDisable", -99)
 		' As below, a box counts as chosen only when it is both checked and enabled.
 		If Not (CheckBox1.Checked And CheckBox1.Enabled) And Not (CheckBox2.Checked And CheckBox2.Enabled) And Not (CheckBox3.Checked And CheckBox3.Enabled) And _
 		   Not (CheckBox4.Checked And CheckBox4.Enabled) And Not (CheckBox5.Checked And CheckBox5.Enabled) And Not (CheckBox6.Checked And CheckBox6.Enabled) And _
@@ -216,6 +215,7 @@ JXL:
 		Dim Res As DialogResult
 		Res = MessageBox.Show("您真的要减肥么？" & ControlChars.CrLf & "如果您对某些项目不是很了解，请点击[帮助]按钮！", "提示", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 		If Res = DialogResult.No Then Exit Sub
+		SaveReg("", "SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winlogon", "SFCDisable", -99)
 
 		Dim mdir As DirectoryInfo, mfile As FileInfo, i As Integer
 		Dim s As String, Fs As IFileSystem3
@@ -367,10 +367,11 @@ JXL:
 			mfile = New FileInfo(s & "\Fonts\batang.ttc") : If mfile.Exists Then mfile.Delete() : i += 1
 			Call WriteLog("系统减肥实用程序成功的删除系统自带的字体文件" & CStr(i) & "个", 4)
 		End If
+		' The error is logged before the load handler runs, whose On Error statement clears it.
+		If Err.Number > 0 Then Call WriteLog("在进行系统减肥时发生一个错误：" & Err.Description, 1)
 		' Running the load handler again redraws the disk bar and disables the items just removed.
 		' It also writes the startup log entry again.
 		frmJf_Load(sender, e)
-		If Err.Number > 0 Then Call WriteLog("在进行系统减肥时发生一个错误：" & Err.Description, 1)
 	End Sub
 
 	Private Sub butHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

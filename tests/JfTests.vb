@@ -48,7 +48,13 @@ Public Class JfTests
         Assert.Contains(log, Function(t) t.Contains("成功的删除系统自带的字体文件2个"))
         Assert.True(jf.CheckBox1.Checked And Not jf.CheckBox1.Enabled)
         Assert.True(jf.CheckBox7.Checked And Not jf.CheckBox7.Enabled)
+        Assert.Equal(-99, SfcDisable())
+        Assert.DoesNotContain(log, Function(t) t.Contains("在进行系统减肥时发生一个错误"))
     End Sub
+
+    Private Shared Function SfcDisable() As Object
+        Return Host.ReadValue(Microsoft.Win32.Registry.LocalMachine, "SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winlogon", "SFCDisable")
+    End Function
 
     <Fact>
     Public Sub TempFilesEmptiesPrefetchAndRegisteredPackagesAndKeepsThem()
@@ -65,6 +71,8 @@ Public Class JfTests
         Assert.Empty(Directory.GetFileSystemEntries(Path.Combine(windir, "RegisteredPackages")))
         Assert.False(File.Exists(Path.Combine(temp, "file.tmp")))
         Assert.Contains(Host.LogEntries(), Function(t) t.Contains("成功的清除了部分系统临时文件"))
+        ' Mono has no IE cache or History folder, so their lines fail and the failure is logged.
+        Assert.Contains(Host.LogEntries(), Function(t) t.Contains("在进行系统减肥时发生一个错误"))
     End Sub
 
     <Fact>
@@ -76,5 +84,11 @@ Public Class JfTests
         Assert.Equal("对不起！您没有选择任何要减肥的项目！", Host.Shown.Last())
         Assert.True(File.Exists(Path.Combine(windir, "Driver Cache", "i386", "driver.cab")))
         Assert.Equal(2, Directory.GetFiles(Path.Combine(windir, "Fonts")).Length)
+        jf.CheckBox1.Checked = True
+        Host.Answer(DialogResult.No)
+        jf.butAct.PerformClick()
+        Assert.StartsWith("您真的要减肥么？", Host.Shown.Last())
+        Assert.True(File.Exists(Path.Combine(windir, "Driver Cache", "i386", "driver.cab")))
+        Assert.Equal(0, SfcDisable())
     End Sub
 End Class
