@@ -84,16 +84,18 @@ Public Class frmMain
     ' and the black label, so the orange fill and red label last only until the tile repaints.
     ' MouseMove fires on every pointer movement, so the whole highlight is drawn again and again
     ' while the pointer stays over the tile.
-    Me.picSet.CreateGraphics.FillRectangle( _
-            New SolidBrush(Color.Orange), _
-            0, _
-            0, _
-            Me.picSet.Width, _
-            Me.picSet.Height)
-    ' The icon at x 8 centres a 48-pixel image in the 64-pixel tile (8 + 48 + 8 = 64). The label
-    ' at y 49 starts one pixel below the icon's bottom edge at 48, leaving 15 pixels for the text.
-    Me.picSet.CreateGraphics.DrawImage(Me.ilsMain.Images(0), 8, 0)
-    Me.picSet.CreateGraphics.DrawString("设置向导", New Font("宋体", 10), New SolidBrush(Color.Red), 4, 49)
+    Using g As Graphics = Me.picSet.CreateGraphics, f As New Font("宋体", 10)
+      g.FillRectangle( _
+              Brushes.Orange, _
+              0, _
+              0, _
+              Me.picSet.Width, _
+              Me.picSet.Height)
+      ' The icon at x 8 centres a 48-pixel image in the 64-pixel tile (8 + 48 + 8 = 64). The label
+      ' at y 49 starts one pixel below the icon's bottom edge at 48, leaving 15 pixels for the text.
+      g.DrawImage(Me.ilsMain.Images(0), 8, 0)
+      g.DrawString("设置向导", f, Brushes.Red, 4, 49)
+    End Using
 
     ' Every MouseMove handler clears the border of all eleven other tiles, which keeps at most one
     ' tile bordered. A tile added to the menu needs a line in each of these handlers and a handler
@@ -115,8 +117,10 @@ Public Class frmMain
 
   Private Sub picSET_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picSet.MouseLeave
     Me.picSet.BorderStyle = BorderStyle.None '设置为无边界
-    Me.picSet.CreateGraphics.DrawImage(Me.ilsMain.Images(0), 8, 0)
-    Me.picSet.CreateGraphics.DrawString("设置向导", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using g As Graphics = Me.picSet.CreateGraphics, f As New Font("宋体", 10)
+      g.DrawImage(Me.ilsMain.Images(0), 8, 0)
+      g.DrawString("设置向导", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
 
   ''' <summary>
@@ -127,21 +131,25 @@ Public Class frmMain
   ''' </summary>
   Private Sub picSet_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picSet.Paint
     e.Graphics.DrawImage(Me.ilsMain.Images(0), 8, 0)
-    e.Graphics.DrawString("设置向导", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using f As New Font("宋体", 10)
+      e.Graphics.DrawString("设置向导", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
 
   Private Sub picSET2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picSet2.MouseMove
     picSet2.BorderStyle = BorderStyle.FixedSingle
     ' The fill uses picSet's width and height for this tile and every other one. It covers the
     ' whole tile only because all twelve tiles are 64x64 in the designer.
-    Me.picSet2.CreateGraphics.FillRectangle( _
-            New SolidBrush(Color.Orange), _
-            0, _
-            0, _
-            Me.picSet.Width, _
-            Me.picSet.Height)
-    Me.picSet2.CreateGraphics.DrawImage(Me.ilsMain.Images(1), 8, 0)
-    Me.picSet2.CreateGraphics.DrawString("手动设置", New Font("宋体", 10), New SolidBrush(Color.Red), 4, 49)
+    Using g As Graphics = Me.picSet2.CreateGraphics, f As New Font("宋体", 10)
+      g.FillRectangle( _
+              Brushes.Orange, _
+              0, _
+              0, _
+              Me.picSet.Width, _
+              Me.picSet.Height)
+      g.DrawImage(Me.ilsMain.Images(1), 8, 0)
+      g.DrawString("手动设置", f, Brushes.Red, 4, 49)
+    End Using
     '设置其它为无边界
     picSet.BorderStyle = BorderStyle.None
     picInfo.BorderStyle = BorderStyle.None
@@ -158,28 +166,34 @@ Public Class frmMain
 
   Private Sub picSET2_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picSet2.MouseLeave
     Me.picSet2.BorderStyle = BorderStyle.None '设置为无边界
-    Me.picSet2.CreateGraphics.DrawImage(Me.ilsMain.Images(1), 8, 0)
-    Me.picSet2.CreateGraphics.DrawString("手动设置", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using g As Graphics = Me.picSet2.CreateGraphics, f As New Font("宋体", 10)
+      g.DrawImage(Me.ilsMain.Images(1), 8, 0)
+      g.DrawString("手动设置", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
 
   Private Sub picSet2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picSet2.Paint
     '窗体重绘的时候重画图片和文字
     e.Graphics.DrawImage(Me.ilsMain.Images(1), 8, 0)
-    e.Graphics.DrawString("手动设置", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using f As New Font("宋体", 10)
+      e.Graphics.DrawString("手动设置", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
 
   Private Sub picInfo_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picInfo.MouseMove
     '设置边界为1
     picInfo.BorderStyle = BorderStyle.FixedSingle
     '设置背景色
-    Me.picInfo.CreateGraphics.FillRectangle( _
-            New SolidBrush(Color.Orange), _
-            0, _
-            0, _
-            Me.picSet.Width, _
-            Me.picSet.Height)
-    Me.picInfo.CreateGraphics.DrawImage(Me.ilsMain.Images(2), 8, 0)
-    Me.picInfo.CreateGraphics.DrawString("系统信息", New Font("宋体", 10), New SolidBrush(Color.Red), 4, 49)
+    Using g As Graphics = Me.picInfo.CreateGraphics, f As New Font("宋体", 10)
+      g.FillRectangle( _
+              Brushes.Orange, _
+              0, _
+              0, _
+              Me.picSet.Width, _
+              Me.picSet.Height)
+      g.DrawImage(Me.ilsMain.Images(2), 8, 0)
+      g.DrawString("系统信息", f, Brushes.Red, 4, 49)
+    End Using
     '设置其它为无边界
     picSet.BorderStyle = BorderStyle.None
     picSet2.BorderStyle = BorderStyle.None
@@ -197,27 +211,33 @@ Public Class frmMain
 
   Private Sub picInfo_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picInfo.MouseLeave
     Me.picInfo.BorderStyle = BorderStyle.None '设置为无边界
-    Me.picInfo.CreateGraphics.DrawImage(Me.ilsMain.Images(2), 8, 0)
-    Me.picInfo.CreateGraphics.DrawString("系统信息", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using g As Graphics = Me.picInfo.CreateGraphics, f As New Font("宋体", 10)
+      g.DrawImage(Me.ilsMain.Images(2), 8, 0)
+      g.DrawString("系统信息", f, Brushes.Black, 4, 49)
+    End Using
 
   End Sub
   Private Sub picInfo_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picInfo.Paint
     e.Graphics.DrawImage(Me.ilsMain.Images(2), 8, 0)
-    e.Graphics.DrawString("系统信息", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using f As New Font("宋体", 10)
+      e.Graphics.DrawString("系统信息", f, Brushes.Black, 4, 49)
+    End Using
 
   End Sub
   Private Sub picTest_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picTest.MouseMove
     '设置边界为1
     picTest.BorderStyle = BorderStyle.FixedSingle
     '设置背景色
-    Me.picTest.CreateGraphics.FillRectangle( _
-            New SolidBrush(Color.Orange), _
-            0, _
-            0, _
-            Me.picSet.Width, _
-            Me.picSet.Height)
-    Me.picTest.CreateGraphics.DrawImage(Me.ilsMain.Images(3), 8, 0)
-    Me.picTest.CreateGraphics.DrawString("系统测试", New Font("宋体", 10), New SolidBrush(Color.Red), 4, 49)
+    Using g As Graphics = Me.picTest.CreateGraphics, f As New Font("宋体", 10)
+      g.FillRectangle( _
+              Brushes.Orange, _
+              0, _
+              0, _
+              Me.picSet.Width, _
+              Me.picSet.Height)
+      g.DrawImage(Me.ilsMain.Images(3), 8, 0)
+      g.DrawString("系统测试", f, Brushes.Red, 4, 49)
+    End Using
     '设置其它为无边界
     picSet.BorderStyle = BorderStyle.None
     picSet2.BorderStyle = BorderStyle.None
@@ -234,26 +254,32 @@ Public Class frmMain
 
   Private Sub picTest_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picTest.MouseLeave
     Me.picTest.BorderStyle = BorderStyle.None '设置为无边界
-    Me.picTest.CreateGraphics.DrawImage(Me.ilsMain.Images(3), 8, 0)
-    Me.picTest.CreateGraphics.DrawString("系统测试", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using g As Graphics = Me.picTest.CreateGraphics, f As New Font("宋体", 10)
+      g.DrawImage(Me.ilsMain.Images(3), 8, 0)
+      g.DrawString("系统测试", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
 
   Private Sub picTest_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picTest.Paint
     e.Graphics.DrawImage(Me.ilsMain.Images(3), 8, 0)
-    e.Graphics.DrawString("系统测试", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using f As New Font("宋体", 10)
+      e.Graphics.DrawString("系统测试", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
   Private Sub picserv_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picServ.MouseMove
     '设置边界为1
     picServ.BorderStyle = BorderStyle.FixedSingle
     '设置背景色
-    Me.picServ.CreateGraphics.FillRectangle( _
-            New SolidBrush(Color.Orange), _
-            0, _
-            0, _
-            Me.picSet.Width, _
-            Me.picSet.Height)
-    Me.picServ.CreateGraphics.DrawImage(Me.ilsMain.Images(4), 8, 0)
-    Me.picServ.CreateGraphics.DrawString("系统服务", New Font("宋体", 10), New SolidBrush(Color.Red), 4, 49)
+    Using g As Graphics = Me.picServ.CreateGraphics, f As New Font("宋体", 10)
+      g.FillRectangle( _
+              Brushes.Orange, _
+              0, _
+              0, _
+              Me.picSet.Width, _
+              Me.picSet.Height)
+      g.DrawImage(Me.ilsMain.Images(4), 8, 0)
+      g.DrawString("系统服务", f, Brushes.Red, 4, 49)
+    End Using
     '设置其它为无边界
     picSet.BorderStyle = BorderStyle.None
     picSet2.BorderStyle = BorderStyle.None
@@ -269,25 +295,31 @@ Public Class frmMain
   End Sub
   Private Sub picserv_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picServ.MouseLeave
     Me.picServ.BorderStyle = BorderStyle.None '设置为无边界
-    Me.picServ.CreateGraphics.DrawImage(Me.ilsMain.Images(4), 8, 0)
-    Me.picServ.CreateGraphics.DrawString("系统服务", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using g As Graphics = Me.picServ.CreateGraphics, f As New Font("宋体", 10)
+      g.DrawImage(Me.ilsMain.Images(4), 8, 0)
+      g.DrawString("系统服务", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
   Private Sub picserv_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picServ.Paint
     e.Graphics.DrawImage(Me.ilsMain.Images(4), 8, 0)
-    e.Graphics.DrawString("系统服务", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using f As New Font("宋体", 10)
+      e.Graphics.DrawString("系统服务", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
   Private Sub picpro_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picPro.MouseMove
     '设置边界为1
     picPro.BorderStyle = BorderStyle.FixedSingle
     '设置背景色
-    Me.picPro.CreateGraphics.FillRectangle( _
-            New SolidBrush(Color.Orange), _
-            0, _
-            0, _
-            Me.picSet.Width, _
-            Me.picSet.Height)
-    Me.picPro.CreateGraphics.DrawImage(Me.ilsMain.Images(5), 8, 0)
-    Me.picPro.CreateGraphics.DrawString("进程线程", New Font("宋体", 10), New SolidBrush(Color.Red), 4, 49)
+    Using g As Graphics = Me.picPro.CreateGraphics, f As New Font("宋体", 10)
+      g.FillRectangle( _
+              Brushes.Orange, _
+              0, _
+              0, _
+              Me.picSet.Width, _
+              Me.picSet.Height)
+      g.DrawImage(Me.ilsMain.Images(5), 8, 0)
+      g.DrawString("进程线程", f, Brushes.Red, 4, 49)
+    End Using
     '设置其它为无边界
     picSet.BorderStyle = BorderStyle.None
     picSet2.BorderStyle = BorderStyle.None
@@ -303,27 +335,33 @@ Public Class frmMain
   End Sub
   Private Sub picpro_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picPro.MouseLeave
     Me.picPro.BorderStyle = BorderStyle.None '设置为无边界
-    Me.picPro.CreateGraphics.DrawImage(Me.ilsMain.Images(5), 8, 0)
-    Me.picPro.CreateGraphics.DrawString("进程线程", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using g As Graphics = Me.picPro.CreateGraphics, f As New Font("宋体", 10)
+      g.DrawImage(Me.ilsMain.Images(5), 8, 0)
+      g.DrawString("进程线程", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
   Private Sub picpro_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picPro.Paint
     e.Graphics.DrawImage(Me.ilsMain.Images(5), 8, 0)
-    e.Graphics.DrawString("进程线程", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using f As New Font("宋体", 10)
+      e.Graphics.DrawString("进程线程", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
   Private Sub picclear_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picClear.MouseMove
     '设置边界为1
     picClear.BorderStyle = BorderStyle.FixedSingle
     '设置背景色
-    Me.picClear.CreateGraphics.FillRectangle( _
-            New SolidBrush(Color.Orange), _
-            0, _
-            0, _
-            Me.picSet.Width, _
-            Me.picSet.Height)
-    ' Images from ilsTemp are drawn with an explicit 48x48 size. That is the same size both image
-    ' lists store their images at, so the icon matches the ilsMain tiles.
-    Me.picClear.CreateGraphics.DrawImage(Me.ilsTemp.Images(0), 8, 0, 48, 48)
-    Me.picClear.CreateGraphics.DrawString("系统清理", New Font("宋体", 10), New SolidBrush(Color.Red), 4, 49)
+    Using g As Graphics = Me.picClear.CreateGraphics, f As New Font("宋体", 10)
+      g.FillRectangle( _
+              Brushes.Orange, _
+              0, _
+              0, _
+              Me.picSet.Width, _
+              Me.picSet.Height)
+      ' Images from ilsTemp are drawn with an explicit 48x48 size. That is the same size both image
+      ' lists store their images at, so the icon matches the ilsMain tiles.
+      g.DrawImage(Me.ilsTemp.Images(0), 8, 0, 48, 48)
+      g.DrawString("系统清理", f, Brushes.Red, 4, 49)
+    End Using
     '设置其它为无边界
     picSet.BorderStyle = BorderStyle.None
     picSet2.BorderStyle = BorderStyle.None
@@ -339,25 +377,31 @@ Public Class frmMain
   End Sub
   Private Sub picclear_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picClear.MouseLeave
     Me.picClear.BorderStyle = BorderStyle.None '设置为无边界
-    Me.picClear.CreateGraphics.DrawImage(Me.ilsTemp.Images(0), 8, 0, 48, 48)
-    Me.picClear.CreateGraphics.DrawString("系统清理", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using g As Graphics = Me.picClear.CreateGraphics, f As New Font("宋体", 10)
+      g.DrawImage(Me.ilsTemp.Images(0), 8, 0, 48, 48)
+      g.DrawString("系统清理", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
   Private Sub picclear_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picClear.Paint
     e.Graphics.DrawImage(Me.ilsTemp.Images(0), 8, 0, 48, 48)
-    e.Graphics.DrawString("系统清理", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using f As New Font("宋体", 10)
+      e.Graphics.DrawString("系统清理", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
   Private Sub picJF_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picJF.MouseMove
     '设置边界为1
     picJF.BorderStyle = BorderStyle.FixedSingle
     '设置背景色
-    Me.picJF.CreateGraphics.FillRectangle( _
-            New SolidBrush(Color.Orange), _
-            0, _
-            0, _
-            Me.picSet.Width, _
-            Me.picSet.Height)
-    Me.picJF.CreateGraphics.DrawImage(Me.ilsTemp.Images(1), 8, 0, 48, 48)
-    Me.picJF.CreateGraphics.DrawString("系统减肥", New Font("宋体", 10), New SolidBrush(Color.Red), 4, 49)
+    Using g As Graphics = Me.picJF.CreateGraphics, f As New Font("宋体", 10)
+      g.FillRectangle( _
+              Brushes.Orange, _
+              0, _
+              0, _
+              Me.picSet.Width, _
+              Me.picSet.Height)
+      g.DrawImage(Me.ilsTemp.Images(1), 8, 0, 48, 48)
+      g.DrawString("系统减肥", f, Brushes.Red, 4, 49)
+    End Using
     '设置其它为无边界
     picSet.BorderStyle = BorderStyle.None
     picSet2.BorderStyle = BorderStyle.None
@@ -373,26 +417,32 @@ Public Class frmMain
   End Sub
   Private Sub picJF_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picJF.MouseLeave
     Me.picJF.BorderStyle = BorderStyle.None '设置为无边界
-    Me.picJF.CreateGraphics.DrawImage(Me.ilsTemp.Images(1), 8, 0, 48, 48)
-    Me.picJF.CreateGraphics.DrawString("系统减肥", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using g As Graphics = Me.picJF.CreateGraphics, f As New Font("宋体", 10)
+      g.DrawImage(Me.ilsTemp.Images(1), 8, 0, 48, 48)
+      g.DrawString("系统减肥", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
   Private Sub picJF_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picJF.Paint
     e.Graphics.DrawImage(Me.ilsTemp.Images(1), 8, 0, 48, 48)
-    e.Graphics.DrawString("系统减肥", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using f As New Font("宋体", 10)
+      e.Graphics.DrawString("系统减肥", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
 
   Private Sub pictools_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picTools.MouseMove
     '设置边界为1
     picTools.BorderStyle = BorderStyle.FixedSingle
     '设置背景色
-    Me.picTools.CreateGraphics.FillRectangle( _
-            New SolidBrush(Color.Orange), _
-            0, _
-            0, _
-            Me.picSet.Width, _
-            Me.picSet.Height)
-    Me.picTools.CreateGraphics.DrawImage(Me.ilsMain.Images(6), 8, 0)
-    Me.picTools.CreateGraphics.DrawString("其他工具", New Font("宋体", 10), New SolidBrush(Color.Red), 4, 49)
+    Using g As Graphics = Me.picTools.CreateGraphics, f As New Font("宋体", 10)
+      g.FillRectangle( _
+              Brushes.Orange, _
+              0, _
+              0, _
+              Me.picSet.Width, _
+              Me.picSet.Height)
+      g.DrawImage(Me.ilsMain.Images(6), 8, 0)
+      g.DrawString("其他工具", f, Brushes.Red, 4, 49)
+    End Using
 
     '设置其它为无边界
     picSet.BorderStyle = BorderStyle.None
@@ -409,25 +459,31 @@ Public Class frmMain
   End Sub
   Private Sub pictools_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picTools.MouseLeave
     Me.picTools.BorderStyle = BorderStyle.None '设置为无边界
-    Me.picTools.CreateGraphics.DrawImage(Me.ilsMain.Images(6), 8, 0)
-    Me.picTools.CreateGraphics.DrawString("其他工具", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using g As Graphics = Me.picTools.CreateGraphics, f As New Font("宋体", 10)
+      g.DrawImage(Me.ilsMain.Images(6), 8, 0)
+      g.DrawString("其他工具", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
   Private Sub pictools_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picTools.Paint
     e.Graphics.DrawImage(Me.ilsMain.Images(6), 8, 0)
-    e.Graphics.DrawString("其他工具", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using f As New Font("宋体", 10)
+      e.Graphics.DrawString("其他工具", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
   Private Sub picaset_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picASet.MouseMove
     '设置边界为1
     picASet.BorderStyle = BorderStyle.FixedSingle
     '设置背景色
-    Me.picASet.CreateGraphics.FillRectangle( _
-            New SolidBrush(Color.Orange), _
-            0, _
-            0, _
-            Me.picSet.Width, _
-            Me.picSet.Height)
-    Me.picASet.CreateGraphics.DrawImage(Me.ilsTemp.Images(2), 8, 0, 48, 48)
-    Me.picASet.CreateGraphics.DrawString("个性设置", New Font("宋体", 10), New SolidBrush(Color.Red), 4, 49)
+    Using g As Graphics = Me.picASet.CreateGraphics, f As New Font("宋体", 10)
+      g.FillRectangle( _
+              Brushes.Orange, _
+              0, _
+              0, _
+              Me.picSet.Width, _
+              Me.picSet.Height)
+      g.DrawImage(Me.ilsTemp.Images(2), 8, 0, 48, 48)
+      g.DrawString("个性设置", f, Brushes.Red, 4, 49)
+    End Using
     '设置其它为无边界
     picSet.BorderStyle = BorderStyle.None
     picSet2.BorderStyle = BorderStyle.None
@@ -443,25 +499,31 @@ Public Class frmMain
   End Sub
   Private Sub picaset_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picASet.MouseLeave
     Me.picASet.BorderStyle = BorderStyle.None '设置为无边界
-    Me.picASet.CreateGraphics.DrawImage(Me.ilsTemp.Images(2), 8, 0, 48, 48)
-    Me.picASet.CreateGraphics.DrawString("个性设置", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using g As Graphics = Me.picASet.CreateGraphics, f As New Font("宋体", 10)
+      g.DrawImage(Me.ilsTemp.Images(2), 8, 0, 48, 48)
+      g.DrawString("个性设置", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
   Private Sub picaset_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picASet.Paint
     e.Graphics.DrawImage(Me.ilsTemp.Images(2), 8, 0, 48, 48)
-    e.Graphics.DrawString("个性设置", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using f As New Font("宋体", 10)
+      e.Graphics.DrawString("个性设置", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
   Private Sub picabout_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picAbout.MouseMove
     '设置边界为1
     picAbout.BorderStyle = BorderStyle.FixedSingle
     '设置背景色
-    Me.picAbout.CreateGraphics.FillRectangle( _
-            New SolidBrush(Color.Orange), _
-            0, _
-            0, _
-            Me.picSet.Width, _
-            Me.picSet.Height)
-    Me.picAbout.CreateGraphics.DrawImage(Me.ilsMain.Images(7), 8, 0, 48, 48)
-    Me.picAbout.CreateGraphics.DrawString("关于软件", New Font("宋体", 10), New SolidBrush(Color.Red), 4, 49)
+    Using g As Graphics = Me.picAbout.CreateGraphics, f As New Font("宋体", 10)
+      g.FillRectangle( _
+              Brushes.Orange, _
+              0, _
+              0, _
+              Me.picSet.Width, _
+              Me.picSet.Height)
+      g.DrawImage(Me.ilsMain.Images(7), 8, 0, 48, 48)
+      g.DrawString("关于软件", f, Brushes.Red, 4, 49)
+    End Using
     '设置其它为无边界
     picSet.BorderStyle = BorderStyle.None
     picSet2.BorderStyle = BorderStyle.None
@@ -477,26 +539,32 @@ Public Class frmMain
   End Sub
   Private Sub picabout_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picAbout.MouseLeave
     Me.picAbout.BorderStyle = BorderStyle.None '设置为无边界
-    Me.picAbout.CreateGraphics.DrawImage(Me.ilsMain.Images(7), 8, 0, 48, 48)
-    Me.picAbout.CreateGraphics.DrawString("关于软件", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using g As Graphics = Me.picAbout.CreateGraphics, f As New Font("宋体", 10)
+      g.DrawImage(Me.ilsMain.Images(7), 8, 0, 48, 48)
+      g.DrawString("关于软件", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
   Private Sub picabout_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picAbout.Paint
     e.Graphics.DrawImage(Me.ilsMain.Images(7), 8, 0, 48, 48)
-    e.Graphics.DrawString("关于软件", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using f As New Font("宋体", 10)
+      e.Graphics.DrawString("关于软件", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
 
   Private Sub picreg_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picReg.MouseMove
     '设置边界为1
     picReg.BorderStyle = BorderStyle.FixedSingle
     '设置背景色
-    Me.picReg.CreateGraphics.FillRectangle( _
-            New SolidBrush(Color.Orange), _
-            0, _
-            0, _
-            Me.picSet.Width, _
-            Me.picSet.Height)
-    Me.picReg.CreateGraphics.DrawImage(Me.ilsTemp.Images(3), 8, 0, 48, 48)
-    Me.picReg.CreateGraphics.DrawString("软件注册", New Font("宋体", 10), New SolidBrush(Color.Red), 4, 49)
+    Using g As Graphics = Me.picReg.CreateGraphics, f As New Font("宋体", 10)
+      g.FillRectangle( _
+              Brushes.Orange, _
+              0, _
+              0, _
+              Me.picSet.Width, _
+              Me.picSet.Height)
+      g.DrawImage(Me.ilsTemp.Images(3), 8, 0, 48, 48)
+      g.DrawString("软件注册", f, Brushes.Red, 4, 49)
+    End Using
     '设置其它为无边界
     picSet.BorderStyle = BorderStyle.None
     picSet2.BorderStyle = BorderStyle.None
@@ -512,12 +580,16 @@ Public Class frmMain
   End Sub
   Private Sub picreg_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picReg.MouseLeave
     Me.picReg.BorderStyle = BorderStyle.None '设置为无边界
-    Me.picReg.CreateGraphics.DrawImage(Me.ilsTemp.Images(3), 8, 0, 48, 48)
-    Me.picReg.CreateGraphics.DrawString("软件注册", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using g As Graphics = Me.picReg.CreateGraphics, f As New Font("宋体", 10)
+      g.DrawImage(Me.ilsTemp.Images(3), 8, 0, 48, 48)
+      g.DrawString("软件注册", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
   Private Sub picreg_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picReg.Paint
     e.Graphics.DrawImage(Me.ilsTemp.Images(3), 8, 0, 48, 48)
-    e.Graphics.DrawString("软件注册", New Font("宋体", 10), New SolidBrush(Color.Black), 4, 49)
+    Using f As New Font("宋体", 10)
+      e.Graphics.DrawString("软件注册", f, Brushes.Black, 4, 49)
+    End Using
   End Sub
 #End Region
 #Region "[模块二]"
