@@ -31,9 +31,9 @@ Partial Public Class frmSet2
         End If
         RetStr = ReadReg("", "SOFTWARE\Policies\Microsoft\Windows NT\Reliability", "ShutdownReasonOn", False)
         temp = ReadReg("", "SOFTWARE\Policies\Microsoft\Windows NT\Reliability", "ShutdownReasonUI", False)
-        ' Both values must read as 0, and there is no "None" or empty check here, so anything Val
-        ' turns into 0 also ticks the box.
-        If Val(RetStr) = 0 And Val(temp) = 0 Then
+        ' Both values must read as 0. As below, the string tests stop a missing ShutdownReasonOn,
+        ' Windows' default of tracking on, from counting as a stored 0.
+        If Val(RetStr) = 0 And Val(temp) = 0 And CStr(RetStr) <> "None" And CStr(RetStr) <> "" Then
             CheckBox3.Checked = True
         End If
         RetStr = ReadReg("", "SOFTWARE\Policies\Microsoft\Windows NT\CurrentVersion\MYS", "DisableShowAtLogon", False)
@@ -321,6 +321,12 @@ Partial Public Class frmSet2
             SaveReg("CurrentUser", "Software\Microsoft\Internet Explorer\Main", "Play_Animations", "yes")
         Else
             SaveReg("CurrentUser", "Software\Microsoft\Internet Explorer\Main", "Play_Animations", "no")
+        End If
+        ' The preset ticks CheckBox12 too, so its value is written here as well as on its own tab.
+        If CheckBox12.Checked = True Then
+            SaveReg("CurrentUser", "Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", "NoLowDiskSpaceChecks", 1)
+        Else
+            SaveReg("CurrentUser", "Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", "NoLowDiskSpaceChecks", 0)
         End If
         prbSet2.Value += 83.3
         Dim CountNumber As Integer

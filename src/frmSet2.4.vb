@@ -32,7 +32,7 @@ Partial Public Class frmSet2
 				cmbDisk.Text = ("8M(64M内存推荐)")
 			Case 69 To 130
 				cmbDisk.Text = ("16M(128M内存推荐)")
-			Case 133 To 200
+			Case 131 To 200
 				cmbDisk.Text = ("24M(196M内存推荐)")
 			Case 201 To 260
 				cmbDisk.Text = ("32M(256M内存推荐)")
@@ -102,8 +102,10 @@ Partial Public Class frmSet2
 		' Runs on every paint, so the notice is redrawn and the tab stays disabled while the
 		' condition holds.
 		If OSV = "1" Then
-			e.Graphics.DrawRectangle(New Pen(Color.Orange, 3), New Rectangle(15, 355, 560, 20))
-			e.Graphics.DrawString("对不起！只有Windows2003系统才能使用这些设置！", New Font("宋体", 18), New SolidBrush(Color.Red), 20, 352)
+			Using p As New Pen(Color.Orange, 3), f As New Font("宋体", 18)
+				e.Graphics.DrawRectangle(p, New Rectangle(15, 355, 560, 20))
+				e.Graphics.DrawString("对不起！只有Windows2003系统才能使用这些设置！", f, Brushes.Red, 20, 352)
+			End Using
 			tapCS2p.Enabled = False
 		End If
 		

@@ -63,7 +63,8 @@ Public Class Set2Tests
         Dim tab As Func(Of frmSet2, TabPage) = Function(f) f.tapCS2p
         Dim set2 As frmSet2 = Open(tab)
         Assert.True(set2.CheckBox1.Checked)
-        Assert.False(set2.CheckBox2.Checked Or set2.CheckBox7.Checked Or set2.CheckBox11.Checked Or set2.CheckBox32.Checked)
+        ' The shutdown-reason values are absent here, Windows' default of tracking on.
+        Assert.False(set2.CheckBox2.Checked Or set2.CheckBox3.Checked Or set2.CheckBox7.Checked Or set2.CheckBox11.Checked Or set2.CheckBox32.Checked)
         set2.btnS2pTJ.PerformClick()
         Dim recommended As CheckBox() = {set2.CheckBox1, set2.CheckBox2, set2.CheckBox3, set2.CheckBox5, set2.CheckBox6, set2.CheckBox7, set2.CheckBox8, set2.CheckBox9, set2.CheckBox11, set2.CheckBox12, set2.CheckBox32}
         Assert.All(recommended, Sub(c) Assert.True(c.Checked, c.Name))
@@ -79,8 +80,9 @@ Public Class Set2Tests
         Assert.Equal(4, LM("SYSTEM\CurrentControlSet\Services\Themes", "Start"))
         Assert.Equal("0", LM("SOFTWARE\Microsoft\Windows NT\CurrentVersion\AeDebug", "Auto"))
         Assert.Equal("yes", CU("Software\Microsoft\Internet Explorer\Main", "Play_Animations"))
+        Assert.Equal(1, CU("Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", "NoLowDiskSpaceChecks"))
         set2 = Reopen(set2, tab)
-        Assert.All({set2.CheckBox1, set2.CheckBox2, set2.CheckBox3, set2.CheckBox5, set2.CheckBox6, set2.CheckBox7, set2.CheckBox8, set2.CheckBox9, set2.CheckBox11, set2.CheckBox32}, Sub(c) Assert.True(c.Checked, c.Name))
+        Assert.All({set2.CheckBox1, set2.CheckBox2, set2.CheckBox3, set2.CheckBox5, set2.CheckBox6, set2.CheckBox7, set2.CheckBox8, set2.CheckBox9, set2.CheckBox11, set2.CheckBox12, set2.CheckBox32}, Sub(c) Assert.True(c.Checked, c.Name))
         Assert.False(set2.CheckBox10.Checked)
     End Sub
 
