@@ -86,10 +86,10 @@ Public Class frmASet
                         str1 = ""
                     Case Else
                         If str1.Length < 4 Then str1 = ""
-                        ' Strips exactly the "echo " prefix that SaveCmd writes, so the banner
-                        ' survives a save and reload. For example, "echo 当前用户：%username%" becomes
-                        ' "当前用户：%username%".
-                        If str1.Substring(0, 4) = "echo" Then str1 = str1.Substring(5, str1.Length - 5)
+                        ' Strips exactly the "echo " prefix that SaveCmd writes, and the ^ before
+                        ' each character it escaped, so the banner survives a save and reload. For
+                        ' example, "echo 当前用户：%username%" becomes "当前用户：%username%".
+                        If str1.Substring(0, 4) = "echo" Then str1 = System.Text.RegularExpressions.Regex.Replace(str1.Substring(5, str1.Length - 5), "\^(.)", "$1")
                 End Select
                 If Not (str1 = "") Then TxtCmd.Text += str1 & vbCrLf
             Loop
@@ -143,9 +143,9 @@ Public Class frmASet
         Dim i As Integer
         For i = 0 To TxtCmd.Lines.Length - 1
             ' Blank lines are skipped, because a bare "echo" prints cmd's echo state instead of an
-            ' empty line.
+            ' empty line. cmd's ^, &, |, < and > are escaped with ^ so that echo prints them.
             If Trim(TxtCmd.Lines(i).ToString) = "" Then Continue For
-            tmp1 += "echo " & TxtCmd.Lines(i) + vbCrLf
+            tmp1 += "echo " & TxtCmd.Lines(i).Replace("^", "^^").Replace("&", "^&").Replace("|", "^|").Replace("<", "^<").Replace(">", "^>") + vbCrLf
         Next i
         tmp1 += "@echo on"
         Dim ifiles As Integer
@@ -163,12 +163,13 @@ Public Class frmASet
         ' Hides the script again once it is written. The next save depends on the clearing step
         ' above.
         txt.Attributes = FileAttributes.Hidden
-        Call WriteLog("系统个性化程序成功的保存了您的个性化控制台界面设置！", EventLogEntryType.Information)
         ' Under On Error Resume Next every failed step above is passed over. Any error that
-        ' occurred during the save shows up only here. The success log line above is written
-        ' either way.
+        ' occurred during the save shows up only here, and the success line is logged only
+        ' without one.
         If Err.Number > 0 Then
             Call WriteLog("系统个性化程序在保存个性化控制台界面的时候发生了一个错误。" & vbCrLf + Err.Description, EventLogEntryType.Error)
+        Else
+            Call WriteLog("系统个性化程序成功的保存了您的个性化控制台界面设置！", EventLogEntryType.Information)
         End If
     End Sub
 
@@ -386,7 +387,8 @@ Public Class frmASet
         Dim i As Integer
         ' The Explorer "link" value is a byte array. A sum of 0 means the shortcut name prefix is
         ' off. ButEditSave writes {0,0,0,0} (sum 0, checked) or {23,0,0,0} (sum 23, not checked).
-        bRy = CType(ReadReg("CurrentUser", "Software\Microsoft\Windows\CurrentVersion\Explorer", "link", False), Byte())
+        ' A missing value is Windows' default, the prefix on, and reads as {23,0,0,0}.
+        bRy = If(TryCast(ReadReg("CurrentUser", "Software\Microsoft\Windows\CurrentVersion\Explorer", "link", False), Byte()), New Byte() {23, 0, 0, 0})
         tmp = 0
         For i = 0 To bRy.Length - 1
             tmp += Val(bRy(i))

@@ -33,17 +33,17 @@ Public Class ASetTests
         Assert.False(aset.CheckBox1.Checked)
         aset.butCmdClear.PerformClick()
         Assert.Equal("", aset.TxtCmd.Text)
-        aset.TxtCmd.Text = "欢迎, 光临" & vbCrLf & "" & vbCrLf & "用户："
+        aset.TxtCmd.Text = "欢迎, 光临" & vbCrLf & "<a> & b | c ^" & vbCrLf & "" & vbCrLf & "用户："
         aset.cmbCMD.SelectedItem = "%username%"
         aset.butCmdInsert.PerformClick()
         Assert.EndsWith("用户：%username%", aset.TxtCmd.Text)
         Host.Answer(DialogResult.Yes)
         aset.butCmdSave.PerformClick()
-        Assert.Equal("@echo off" & vbCrLf & "cls" & vbCrLf & "echo 欢迎, 光临" & vbCrLf & "echo 用户：%username%" & vbCrLf & "@echo on",
+        Assert.Equal("@echo off" & vbCrLf & "cls" & vbCrLf & "echo 欢迎, 光临" & vbCrLf & "echo ^<a^> ^& b ^| c ^^" & vbCrLf & "echo 用户：%username%" & vbCrLf & "@echo on",
                      File.ReadAllText(Path.Combine(windir, "me.cmd")))
         Assert.Equal("%systemroot%\me.cmd", Host.ReadValue(Registry.LocalMachine, "SOFTWARE\Microsoft\Command Processor", "AutoRun"))
         aset = Reopen(aset, tab)
-        Assert.Equal("欢迎, 光临" & vbCrLf & "用户：%username%" & vbCrLf, aset.TxtCmd.Text)
+        Assert.Equal("欢迎, 光临" & vbCrLf & "<a> & b | c ^" & vbCrLf & "用户：%username%" & vbCrLf, aset.TxtCmd.Text)
         Assert.True(aset.CheckBox1.Checked)
         aset.butCmdPv.PerformClick()
         Assert.True(Programs.Started("cmd.exe"))
@@ -115,8 +115,13 @@ Public Class ASetTests
 
     <Fact>
     Public Sub DesktopShowsChosenFolderAndSavesTheThreeBoxes()
+        ' No "link" value yet: Windows' default, the shortcut prefix on.
+        Using explorer As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Explorer", True)
+            explorer.DeleteValue("link")
+        End Using
         Dim tab As Func(Of frmASet, TabPage) = Function(f) f.TapDesk
         Dim aset As frmASet = Open(tab)
+        Assert.Contains(Host.LogEntries(), Function(t) t.Contains("系统个性化设置程序启动成功。"))
         aset.lstDesk.SelectedItem = "系统安装路径"
         Assert.Equal("D:\", aset.txtDeskDir.Text)
         Host.ClickLink(aset.LinkLabel1)
