@@ -23,8 +23,4 @@ export MONO_EVENTLOG_TYPE="local:$state/eventlog"
 export windir="$state/windows"
 # The stand-in Windows programs (stubs/programs) are on PATH and note each start here.
 export PATH="$here/stubs/bin:$PATH" WS2003_STARTED="$state/started.log"
-# The program runs in the state folder, where a file literally named \oemlogo.bmp links to
-# /oemlogo.bmp: GDI+ opens the code's "\oemlogo.bmp" (SystemDirectory is "") by that name.
-cd "$state"
-ln -sfn /oemlogo.bmp '\oemlogo.bmp'
 exec mono "$here/src/bin/Debug/net48/WindowsServer2003.exe" "$@"

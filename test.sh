@@ -10,8 +10,6 @@ mkdir -p "$state/registry" "$state/home" "$state/eventlog"
 export MONO_IOMAP=all MONO_REGISTRY_PATH="$state/registry" HOME="$state/home" MONO_EVENTLOG_TYPE="local:$state/eventlog"
 export PATH="$here/stubs/bin:$PATH" WS2003_STARTED="$state/started.log"
 cd "$here/tests/bin/Debug/net48"
-# As start.sh does: GDI+ opens the code's "\oemlogo.bmp" by that literal name here.
-ln -sfn /oemlogo.bmp '\oemlogo.bmp'
 set +e
 # The forms need a display: a virtual X server on a free display number, once it is ready.
 d=90

@@ -270,7 +270,8 @@ Public Class frmASet
         If f1.Exists Then
             ' The file path to the system logo is also where butOemSave copies a newly picked
             ' image.
-            PicOem.Image = Image.FromFile(Environment.SystemDirectory & "\oemlogo.bmp", True)
+            ' Read into memory, so the file is not held open and a save can replace or delete it.
+            PicOem.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Environment.SystemDirectory & "\oemlogo.bmp")), True)
             haveOemPic = True
         Else
             PicOem.Image = Image.FromFile(Application.StartupPath & "\images\oem.bmp")
@@ -285,10 +286,11 @@ Public Class frmASet
             Call MessageBox.Show("对不起！[系统]和[注册到]下面的对话框必须填入一些信息！" & vbCrLf + "请重新填写，或者点击退出按钮。", "提示", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
-        SaveReg("", "SOFTWARE\Microsoft\Windows NT\CurrentVersion", "ProductName", txtOEMSys.Text)
-        SaveReg("", "SOFTWARE\Microsoft\Windows NT\CurrentVersion", "RegisteredOwner", txtOemUser.Text)
-        SaveReg("", "SOFTWARE\Microsoft\Windows NT\CurrentVersion", "RegisteredOrganization", txtOemORG.Text)
-        SaveReg("", "SOFTWARE\Microsoft\Windows NT\CurrentVersion", "ProductId", txtOemLk.Text)
+        ' A value that is not written counts as an error (70, permission denied), reported below.
+        If Not SaveReg("", "SOFTWARE\Microsoft\Windows NT\CurrentVersion", "ProductName", txtOEMSys.Text) Then Err.Raise(70)
+        If Not SaveReg("", "SOFTWARE\Microsoft\Windows NT\CurrentVersion", "RegisteredOwner", txtOemUser.Text) Then Err.Raise(70)
+        If Not SaveReg("", "SOFTWARE\Microsoft\Windows NT\CurrentVersion", "RegisteredOrganization", txtOemORG.Text) Then Err.Raise(70)
+        If Not SaveReg("", "SOFTWARE\Microsoft\Windows NT\CurrentVersion", "ProductId", txtOemLk.Text) Then Err.Raise(70)
         Dim file1 As FileInfo
         ' The logo is copied only when a file was picked and no Clear happened after it. Otherwise
         ' the file on disk is left as is.
@@ -296,12 +298,22 @@ Public Class frmASet
             file1 = New FileInfo(ofdOem.FileName)
             file1.CopyTo(Environment.SystemDirectory & "\oemlogo.bmp", True)
         End If
+        ' With no logo chosen, save2 deletes any existing oemlogo.bmp so the system shows none.
+        If haveOemPic = False Then
+            Call save2()
+        End If
+        ' A failure in the steps above was passed over; it is reported at the end. The ini writes
+        ' below tell of a failure only by WritePrivateProfileString's result, which SaveIni drops.
+        Dim failure As String = If(Err.Number > 0, Err.Description, "")
         Dim ifiles As Integer, i As Integer
         ifiles = FreeFile()
-        SaveIni("General", "Model", txtOem.Text, Environment.SystemDirectory & "\oeminfo.ini")
-        SaveIni("General", "Manufacturer", txtOemAdd.Text, Environment.SystemDirectory & "\oeminfo.ini")
+        ' The prompt texts that LoadOem shows in empty boxes are saved as empty.
+        SaveIni("General", "Model", If(txtOem.Text = "请输入OEM厂商名称", "", txtOem.Text), Environment.SystemDirectory & "\oeminfo.ini")
+        SaveIni("General", "Manufacturer", If(txtOemAdd.Text = "请输入OEM厂商地址", "", txtOemAdd.Text), Environment.SystemDirectory & "\oeminfo.ini")
+        ' No key name removes the whole section, so support lines deleted in the box do not stay.
+        SaveIni("Support Information", Nothing, Nothing, Environment.SystemDirectory & "\oeminfo.ini")
         For i = 0 To txtOemInfo.Lines.Length - 1
-            If Trim(txtOemInfo.Lines.GetValue(i)) = "" Then
+            If Trim(txtOemInfo.Lines.GetValue(i)) = "" Or txtOemInfo.Text = "请在这里输入OEM信息" Then
                 Continue For
             Else
                 ' Keys follow the text box line index, with blank lines skipped but still counted.
@@ -309,12 +321,12 @@ Public Class frmASet
                 SaveIni("Support Information", "Line" & (i + 1), txtOemInfo.Lines.GetValue(i), Environment.SystemDirectory & "\oeminfo.ini")
             End If
         Next i
-        Call MessageBox.Show("您的OEM设置信息保存成功！您可以点击[预览]按钮看效果！", "提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
-        Call WriteLog("系统个性化设置程序成功的保存了您的OEM设置信息！", EventLogEntryType.Information)
-        ' With no logo chosen, save2 deletes any existing oemlogo.bmp so the system shows none.
-        ' This runs after the success message.
-        If haveOemPic = False Then
-            Call save2()
+        If failure <> "" Then
+            Call MessageBox.Show("保存OEM设置信息时发生了一个错误：" & failure, "提示", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Call WriteLog("系统个性化设置程序在保存OEM设置信息的时候发生了一个错误。" & vbCrLf + failure, EventLogEntryType.Error)
+        Else
+            Call MessageBox.Show("您的OEM设置信息保存成功！您可以点击[预览]按钮看效果！", "提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Call WriteLog("系统个性化设置程序成功的保存了您的OEM设置信息！", EventLogEntryType.Information)
         End If
     End Sub
 

@@ -51,7 +51,7 @@ Module modMain
     ''' "". Any failure, such as a missing subkey, returns "None", so callers must check for that
     ''' string. A missing value under an existing key returns Nothing.
     ''' </summary>
-    Public Function ReadReg(ByVal x As String, ByVal xSubkey As String, ByVal xName As String, Optional ByVal Oerr As Boolean = False)
+    Public Function ReadReg(ByVal x As String, ByVal xSubkey As String, ByVal xName As String, Optional ByRef Oerr As Boolean = False)
         '读取注册表，并返回一个变量，x为主键,包括LocalMachine ,CurrentUser,省略默认为LocalMachine
         Try
             Select Case x
@@ -72,8 +72,8 @@ Module modMain
     End Function
 
     ''' <summary>
-    ''' Keys are never created, so the subkey must already exist. An unknown x writes nothing, and
-    ''' failures are swallowed with no result to test.
+    ''' Keys are never created, so the subkey must already exist. An unknown x writes nothing.
+    ''' Failures are swallowed; the result is True when the value was written, False when not.
     ''' </summary>
     Public Function SaveReg(ByVal x As String, ByVal xSubkey As String, ByVal xName As String, ByVal xValue As Object)
         '保存注册表，xValue为保存的值，x为主键,包括LocalMachine,CurrentUser,省略默认为LocalMachine
@@ -85,10 +85,14 @@ Module modMain
                     Microsoft.Win32.Registry.CurrentUser.OpenSubKey(xSubkey, True).SetValue(xName, xValue)
                 Case "LocalMachine"
                     Microsoft.Win32.Registry.LocalMachine.OpenSubKey(xSubkey, True).SetValue(xName, xValue)
+                Case Else
+                    Return False
             End Select
+            Return True
         Catch
             Err.Clear()
             '保存失败则返回
+            Return False
         End Try
     End Function
 

@@ -81,6 +81,27 @@ Public Class ASetTests
     End Sub
 
     <Fact>
+    Public Sub OemSavesNoPromptTextAndReportsAFailedLogoCopy()
+        Dim aset As frmASet = Open(Function(f) f.tapOem)
+        Assert.Equal({"请输入OEM厂商名称", "请输入OEM厂商地址", "请在这里输入OEM信息"}, {aset.txtOem.Text, aset.txtOemAdd.Text, aset.txtOemInfo.Text})
+        Host.Answer(DialogResult.OK)
+        aset.butOemSave.PerformClick()
+        Assert.Equal({"[General]", "Model=", "Manufacturer="}, File.ReadAllLines("/oeminfo.ini"))
+        ' The chosen picture is gone by the time it is copied.
+        Dim logo As String = Path.Combine(windir, "logo.bmp")
+        Using picture As New Bitmap(7, 5)
+            picture.Save(logo, Imaging.ImageFormat.Bmp)
+        End Using
+        Host.ChooseFile(aset.ofdOem, logo)
+        File.Delete(logo)
+        Host.Answer(DialogResult.OK)
+        aset.butOemSave.PerformClick()
+        Assert.StartsWith("保存OEM设置信息时发生了一个错误：", Host.Shown.Last())
+        Assert.Contains(Host.LogEntries(), Function(t) t.Contains("在保存OEM设置信息的时候发生了一个错误"))
+        Assert.False(File.Exists("/oemlogo.bmp"))
+    End Sub
+
+    <Fact>
     Public Sub OemSavesRegistryOemInfoAndLogoAndLoadsThemBack()
         Dim tab As Func(Of frmASet, TabPage) = Function(f) f.tapOem
         Dim aset As frmASet = Open(tab)
@@ -109,6 +130,10 @@ Public Class ASetTests
                      {aset.txtOEMSys.Text, aset.txtOemUser.Text, aset.txtOemORG.Text, aset.txtOemLk.Text, aset.txtOem.Text, aset.txtOemAdd.Text})
         Assert.Equal("s1" & vbCrLf & "s3" & vbCrLf & "s4" & vbCrLf & "s5" & vbCrLf, aset.txtOemInfo.Text)
         Assert.Equal(New Size(7, 5), aset.PicOem.Image.Size)
+        aset.txtOemInfo.Text = "t1"
+        Host.Answer(DialogResult.OK)
+        aset.butOemSave.PerformClick()
+        Assert.Equal({"[General]", "Model=型号一", "Manufacturer=示例制造", "[Support Information]", "Line1=t1"}, File.ReadAllLines("/oeminfo.ini"))
         aset.butOemV.PerformClick()
         Assert.True(Programs.Started("rundll32.exe shell32.dll,Control_RunDLLAsUser sysdm.cpl"))
     End Sub

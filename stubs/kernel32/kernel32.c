@@ -106,7 +106,7 @@ int WritePrivateProfileStringA(const char *section, const char *key, const char 
                                const char *file)
 {
     char *path = unix_path(file), *text = read_all(path), *p = text, *name;
-    size_t len = strlen(text), sec_end = (size_t)-1, key_start = 0, key_end = 0;
+    size_t len = strlen(text), sec_start = 0, sec_end = (size_t)-1, key_start = 0, key_end = 0;
     int in_section = 0, have_key = 0;
     FILE *f;
     if (!value) value = "";
@@ -118,11 +118,14 @@ int WritePrivateProfileStringA(const char *section, const char *key, const char 
         snprintf(copy, sizeof copy, "%.*s", (int)(eol - p), p);
         if ((name = section_name(copy)) != NULL) {
             in_section = strcasecmp(name, section) == 0;
-            if (in_section) sec_end = next;
+            if (in_section) {
+                sec_start = (size_t)(p - text);
+                sec_end = next;
+            }
         } else if (in_section) {
             /* The section ends after its last line that is not blank. */
             if (*trim(copy)) sec_end = next;
-            if (!have_key && key_value(copy, key)) {
+            if (key && !have_key && key_value(copy, key)) {
                 have_key = 1;
                 key_start = (size_t)(p - text);
                 key_end = (size_t)(eol - text);
@@ -136,7 +139,11 @@ int WritePrivateProfileStringA(const char *section, const char *key, const char 
         free(path);
         return 0;
     }
-    if (have_key) {
+    if (!key) {
+        /* No key name: the section is removed, as Windows does. */
+        fwrite(text, 1, sec_end != (size_t)-1 ? sec_start : len, f);
+        if (sec_end != (size_t)-1) fwrite(text + sec_end, 1, len - sec_end, f);
+    } else if (have_key) {
         fwrite(text, 1, key_start, f);
         fprintf(f, "%s=%s", key, value);
         fwrite(text + key_end, 1, len - key_end, f);
