@@ -99,21 +99,21 @@ Public Class FrmPro
 
 		' The division gives a Double and Int drops the fraction. For example 1,536,000 bytes
 		' gives 1500KB and 1,500 bytes gives 1KB.
-		lbMess.Items.Add("进程的虚拟内存：" & Int(myProc(0).VirtualMemorySize / 1024) & "KB")
+		lbMess.Items.Add("进程的虚拟内存：" & Int(myProc(0).VirtualMemorySize64 / 1024) & "KB")
 
-		lbMess.Items.Add("进程的物理内存：" & Int(myProc(0).WorkingSet / 1024) & "KB")
+		lbMess.Items.Add("进程的物理内存：" & Int(myProc(0).WorkingSet64 / 1024) & "KB")
 
-		lbMess.Items.Add("进程的未分页系统内存大小：" & Int(myProc(0).NonpagedSystemMemorySize / 1024) & "KB")
+		lbMess.Items.Add("进程的未分页系统内存大小：" & Int(myProc(0).NonpagedSystemMemorySize64 / 1024) & "KB")
 
-		lbMess.Items.Add("进程的分页内存大小：" & Int(myProc(0).PagedMemorySize / 1024) & "KB")
+		lbMess.Items.Add("进程的分页内存大小：" & Int(myProc(0).PagedMemorySize64 / 1024) & "KB")
 
-		lbMess.Items.Add("进程的专用内存大小：" & Int(myProc(0).PrivateMemorySize / 1024) & "KB")
+		lbMess.Items.Add("进程的专用内存大小：" & Int(myProc(0).PrivateMemorySize64 / 1024) & "KB")
 
-		lbMess.Items.Add("进程的分页系统内存大小：" & Int(myProc(0).PagedSystemMemorySize / 1024) & "KB")
+		lbMess.Items.Add("进程的分页系统内存大小：" & Int(myProc(0).PagedSystemMemorySize64 / 1024) & "KB")
 
-		lbMess.Items.Add("进程的峰值分页内存大小：" & Int(myProc(0).PeakPagedMemorySize / 1024) & "KB")
+		lbMess.Items.Add("进程的峰值分页内存大小：" & Int(myProc(0).PeakPagedMemorySize64 / 1024) & "KB")
 
-		lbMess.Items.Add("进程的峰值虚拟内存大小：" & Int(myProc(0).PeakVirtualMemorySize / 1024) & "KB")
+		lbMess.Items.Add("进程的峰值虚拟内存大小：" & Int(myProc(0).PeakVirtualMemorySize64 / 1024) & "KB")
 
 		lbMess.Items.Add("进程的起始时间：" & myProc(0).StartTime.ToLongTimeString)
 

@@ -1,4 +1,5 @@
-''' <summary>进程线程 (FrmPro) on this machine's processes, with a process that each test starts.</summary>
+''' <summary>进程线程 (FrmPro) on this machine's processes, with a process that each test starts: dd
+''' waiting on its input with a 3 GB buffer, so that it holds more than 2 GB of virtual memory.</summary>
 Public Class ProTests
     Inherits HostTest
     Private ReadOnly sleeper As Process
@@ -6,8 +7,8 @@ Public Class ProTests
 
     Public Sub New()
         program = Path.Combine(Path.GetTempPath(), "ps" & Guid.NewGuid().ToString("N").Substring(0, 8))
-        File.Copy("/bin/sleep", program, True)
-        sleeper = Process.Start(program, "60")
+        File.Copy("/bin/dd", program, True)
+        sleeper = Process.Start(New ProcessStartInfo(program, "bs=3G count=1 of=/dev/null") With {.UseShellExecute = False, .RedirectStandardInput = True})
         Threading.Thread.Sleep(200)
     End Sub
 
@@ -39,6 +40,7 @@ Public Class ProTests
         AssertCountCoversList(pro)
         pro.lbPro.SelectedItem = sleeper.ProcessName
         Assert.Equal("进程的唯一标识符：" & sleeper.Id, pro.lbMess.Items(2))
+        Assert.Equal("进程的虚拟内存：" & sleeper.VirtualMemorySize64 \ 1024 & "KB", pro.lbMess.Items(9))
         Assert.Equal("进程的文件名：" & program, pro.lbMess.Items(18))
         Assert.NotEmpty(pro.lstMod.Items)
         pro.lstMod.SelectedIndex = 0
