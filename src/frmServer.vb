@@ -139,7 +139,8 @@ Public Class frmServer
         sfdsvr.ShowDialog()
     End Sub
     Private Sub sfdsvr_FileOk(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles sfdsvr.FileOk
-        ' Any failure while building or writing the file is skipped without a message.
+        ' A failure while building or writing the file skips to the next line and is reported at
+        ' the end.
         On Error Resume Next
         Dim i, f As Integer
         Dim c As String
@@ -159,6 +160,7 @@ Public Class frmServer
         FileOpen(f, sfdsvr.FileName, OpenMode.Output, OpenAccess.Write)
         Print(f, c)
         FileClose(f)
+        If Err.Number <> 0 Then MessageBox.Show("输出服务信息到文本文件失败！" & vbCrLf & Err.Description, "提示", MessageBoxButtons.OK, MessageBoxIcon.Error)
         c = ""
     End Sub
     ''' <summary>
@@ -176,7 +178,8 @@ Public Class frmServer
                 '更改为自动
                 SaveReg("", "System\CurrentControlSet\Services\" & sName, "Start", 2)
             Next
-            LoadServer("s")
+            ' Reloads the list that the combo shows, services or drivers.
+            Button1_Click(sender, e)
         End If
     End Sub
     ''' <summary>
@@ -197,7 +200,7 @@ Public Class frmServer
                 '更改为禁用
                 SaveReg("", "System\CurrentControlSet\Services\" & sName, "Start", 4)
             Next
-            LoadServer("s")
+            Button1_Click(sender, e)
         End If
     End Sub
 
