@@ -49,6 +49,8 @@ Public Class frmInfo
         Catch ex As InvalidOperationException
             ' The window was closed before systeminfo ended: there is no text box left to fill.
         End Try
+        ' Frees the process handle and its redirected streams.
+        procSysinfo.Close()
     End Sub
 
     ''' <summary>Shows systeminfo's output without its first and last line.</summary>
