@@ -73,8 +73,8 @@ Public Class frmMain
 
     End Select
     ' Written on every start, after any start-up window has opened, with the entry type
-    ' SuccessAudit.
-    modMain.WriteLog("欢迎您使用Windows Server 2003设置工具V1.20版！" & vbCrLf & "示例作者（示例工作室） 1999-2005版权所有" & vbCrLf & "主页：暂无" & vbCrLf & "电子邮件:author@mail.example", EventLogEntryType.SuccessAudit)
+    ' Information.
+    modMain.WriteLog("欢迎您使用Windows Server 2003设置工具V1.20版！" & vbCrLf & "示例作者（示例工作室） 1999-2005版权所有" & vbCrLf & "主页：暂无" & vbCrLf & "电子邮件:author@mail.example", EventLogEntryType.Information)
   End Sub
 
 #Region "[模块一]"

@@ -10,7 +10,7 @@ Public Class MainMenuTests
         ' Mono's OSVersion is short, so Mid gives "" and the XP banner shows.
         Assert.True(main.piclogoXP.Visible)
         Assert.False(main.picLogo2003.Visible)
-        Assert.Single(Host.LogEntries(), Function(t) t.Contains("EntryType: 8") AndAlso t.Contains("欢迎您使用Windows Server 2003设置工具V1.20版"))
+        Assert.Single(Host.LogEntries(), Function(t) t.Contains("EntryType: 4") AndAlso t.Contains("欢迎您使用Windows Server 2003设置工具V1.20版"))
     End Sub
 
     <Fact>
