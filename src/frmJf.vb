@@ -243,9 +243,10 @@ JXL:
 			If mdir.Exists Then
 				Dim objService As System.ServiceProcess.ServiceController
 				objService = New System.ServiceProcess.ServiceController("helpsvc")
-				' The service is stopped before the folder is deleted, and its Start value is set
-				' to 4 (disabled) so it does not start again.
+				' The service is stopped, and has ended, before the folder is deleted, and its Start
+				' value is set to 4 (disabled) so it does not start again.
 				objService.Stop()
+				objService.WaitForStatus(System.ServiceProcess.ServiceControllerStatus.Stopped, TimeSpan.FromSeconds(30))
 				SaveReg("", "SYSTEM\CurrentControlSet\Services\helpsvc", "Start", 4)
 				objService.Close()
 				mdir.Delete(True)

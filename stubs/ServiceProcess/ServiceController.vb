@@ -84,6 +84,15 @@ Namespace System.ServiceProcess
             stopped.Add(name)
         End Sub
 
+        ''' <summary>Waits until the service has this status; past the timeout it throws.</summary>
+        Public Sub WaitForStatus(ByVal desiredStatus As ServiceControllerStatus, ByVal timeout As TimeSpan)
+            Dim ends As DateTime = DateTime.Now + timeout
+            While Status <> desiredStatus
+                If DateTime.Now >= ends Then Throw New System.TimeoutException("Time out has expired and the operation has not been completed.")
+                Threading.Thread.Sleep(250)
+            End While
+        End Sub
+
         Public Sub Close()
         End Sub
 
