@@ -32,6 +32,8 @@ Public Class FrmPro
 				lbPro.Items.Add(myProcesses(i).ProcessName)
 			Catch ex As InvalidOperationException
 			End Try
+			' Frees the native process handle that the Process object holds.
+			myProcesses(i).Dispose()
 		Next
 		' After the loop i equals the array length. With 3 processes i ends at 3, and with none
 		' the loop is skipped and i stays 0.
@@ -298,6 +300,9 @@ Public Class FrmPro
 		For l = 0 To myProcessModules.Count - 1
 			lstMod.Items.Add(myProcessModules(l).ModuleName)
 		Next
+		For Each p As Process In myProc
+			p.Dispose()
+		Next
 		' Err stays set from the first failure anywhere above, so a single failure clears every
 		' line already added.
 		If Err.Number > 0 Then
@@ -328,6 +333,9 @@ Public Class FrmPro
 			lstModInfo.Items.Add("模块注释：" & myProcessModules(lstMod.SelectedIndex).FileVersionInfo.Comments)
 			lstModInfo.Items.Add("模块说明：" & myProcessModules(lstMod.SelectedIndex).FileVersionInfo.FileDescription)
 			lstModInfo.Items.Add("加载模块所需内存：" & Int(myProcessModules(lstMod.SelectedIndex).ModuleMemorySize / 1024) & "KB")
+			For Each p As Process In myProc
+				p.Dispose()
+			Next
 		Catch
 			lstModInfo.Items.Clear()
 			lstModInfo.Items.Add("无法获得该模块的信息，系统禁止访问。")
@@ -393,7 +401,8 @@ Public Class FrmPro
 
 	''' <summary>
 	''' Ends the first process with the selected name after the user confirms with OK. On success
-	''' the list is reloaded, and on failure Err.Description is shown instead.
+	''' the list is reloaded once the process has ended, and on failure Err.Description is shown
+	''' instead.
 	''' </summary>
 	Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 		If lbPro.SelectedItems.Count = 0 Then
@@ -408,6 +417,10 @@ Public Class FrmPro
 				Dim myProcess As New Process
 				Dim myProc As Process() = Process.GetProcessesByName((lbPro.SelectedItem))
 				myProc(0).Kill()
+				myProc(0).WaitForExit()
+				For Each p As Process In myProc
+					p.Dispose()
+				Next
 				FrmPro_Load(sender, e)
 			Catch
 				MessageBox.Show(Err.Description, "Sorry", MessageBoxButtons.OK, MessageBoxIcon.Error)

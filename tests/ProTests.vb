@@ -77,7 +77,7 @@ Public Class ProTests
         Host.Answer(DialogResult.OK)
         pro.Button2.PerformClick()
         Assert.StartsWith("终止该进程可能会发生不可预料的事件！", Host.Shown.Last())
-        ' The list was reloaded right after the kill, which may come before the process has ended.
+        ' The list was reloaded once the process had ended.
         Assert.Empty(pro.lbPro.SelectedItems)
         Assert.True(sleeper.WaitForExit(5000))
         pro.Button3.PerformClick()
