@@ -44,7 +44,7 @@ Public Class FrmPro
 		IsFrmProAct = False
 	End Sub
 
-	Private Sub lbPro_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbPro.SelectedIndexChanged
+	Private Sub lbPro_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbPro.SelectedIndexChanged
 		' A statement that fails is skipped and the handler goes on. Any error raised on the way
 		' is caught by the Err.Number check at the end, which replaces all details with the
 		' access-denied line.
@@ -448,18 +448,18 @@ Public Class FrmPro
 	''' </summary>
 	Private Sub sfdSave_FileOk(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles sfdSave.FileOk
 		Dim i, j As Integer
-		Dim kk As String
+		Dim allLines As String
 		Try
 
 			For j = 0 To lbMess.Items.Count - 1
-				' kk starts as Nothing, and concatenation treats that as an empty string.
-				kk += lbMess.Items(j) & ControlChars.CrLf
+				' allLines starts as Nothing, and concatenation treats that as an empty string.
+				allLines += lbMess.Items(j) & ControlChars.CrLf
 			Next
 			i = FreeFile()
 			FileOpen(i, sfdSave.FileName, OpenMode.Output, OpenAccess.Write)
 			' Print adds no line break of its own, so the file ends with the last CrLf added
 			' above.
-			Print(i, kk)
+			Print(i, allLines)
 			FileClose(i)
 		Catch ex As Exception
 			' The same message is also written to the event log as an error entry.

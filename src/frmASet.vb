@@ -63,7 +63,7 @@ Public Class frmASet
         On Error Resume Next
         Dim iFiles As Integer     '文件捕捉变量
         Dim txt As New FileInfo(Environment.GetEnvironmentVariable("windir") & "\me.cmd")
-        Dim str1 As String        '文件内容缓冲区
+        Dim line As String        '文件内容缓冲区
         If txt.Exists = False Then    '如果文件不存在，输出一些默认的文件
             TxtCmd.Text = "Windows Server 2003 示例工作室专用版" & vbCrLf
             TxtCmd.Text += "(C)版权所有 1999-2005 示例工作室" & vbCrLf
@@ -74,24 +74,24 @@ Public Class frmASet
             iFiles = FreeFile()
             FileOpen(iFiles, Environment.GetEnvironmentVariable("windir") & "\me.cmd", OpenMode.Input)
             Do While Not EOF(iFiles)
-                str1 = LineInput(iFiles)
+                line = LineInput(iFiles)
                 ' The control lines that SaveCmd adds around the banner are dropped here, so only
                 ' the user's own text goes back into TxtCmd.
-                Select Case str1
+                Select Case line
                     Case "@echo off"
-                        str1 = ""
+                        line = ""
                     Case "cls"
-                        str1 = ""
+                        line = ""
                     Case "@echo on"
-                        str1 = ""
+                        line = ""
                     Case Else
-                        If str1.Length < 4 Then str1 = ""
+                        If line.Length < 4 Then line = ""
                         ' Strips exactly the "echo " prefix that SaveCmd writes, and the ^ before
                         ' each character it escaped, so the banner survives a save and reload. For
                         ' example, "echo 当前用户：%username%" becomes "当前用户：%username%".
-                        If str1.Substring(0, 4) = "echo" Then str1 = System.Text.RegularExpressions.Regex.Replace(str1.Substring(5, str1.Length - 5), "\^(.)", "$1")
+                        If line.Substring(0, 4) = "echo" Then line = System.Text.RegularExpressions.Regex.Replace(line.Substring(5, line.Length - 5), "\^(.)", "$1")
                 End Select
-                If Not (str1 = "") Then TxtCmd.Text += str1 & vbCrLf
+                If Not (line = "") Then TxtCmd.Text += line & vbCrLf
             Loop
             FileClose(iFiles)
         End If
@@ -137,17 +137,17 @@ Public Class frmASet
         ' AutoRun makes every new cmd.exe run this script first. That is how the banner appears at
         ' the top of each console.
         SaveReg("", "SOFTWARE\Microsoft\Command Processor", "AutoRun", "%systemroot%\me.cmd")
-        Dim tmp1 As String
-        tmp1 += ("@echo off" & vbCrLf)
-        tmp1 += "cls" & vbCrLf
+        Dim script As String
+        script += ("@echo off" & vbCrLf)
+        script += "cls" & vbCrLf
         Dim i As Integer
         For i = 0 To TxtCmd.Lines.Length - 1
             ' Blank lines are skipped, because a bare "echo" prints cmd's echo state instead of an
             ' empty line. cmd's ^, &, |, < and > are escaped with ^ so that echo prints them.
             If Trim(TxtCmd.Lines(i).ToString) = "" Then Continue For
-            tmp1 += "echo " & TxtCmd.Lines(i).Replace("^", "^^").Replace("&", "^&").Replace("|", "^|").Replace("<", "^<").Replace(">", "^>") + vbCrLf
+            script += "echo " & TxtCmd.Lines(i).Replace("^", "^^").Replace("&", "^&").Replace("|", "^|").Replace("<", "^<").Replace(">", "^>") + vbCrLf
         Next i
-        tmp1 += "@echo on"
+        script += "@echo on"
         Dim ifiles As Integer
         ifiles = FreeFile()
         Dim txt As New FileInfo(Environment.GetEnvironmentVariable("windir") + "\me.cmd")
@@ -157,7 +157,7 @@ Public Class frmASet
             txt.Attributes = FileAttributes.Normal
         End If
         FileOpen(ifiles, Environment.GetEnvironmentVariable("windir") & "\me.cmd", OpenMode.Output)
-        Print(ifiles, tmp1)
+        Print(ifiles, script)
         FileClose(ifiles)
         txt = New FileInfo(Environment.GetEnvironmentVariable("windir") & "\me.cmd")
         ' Hides the script again once it is written. The next save depends on the clearing step
@@ -298,9 +298,9 @@ Public Class frmASet
             file1 = New FileInfo(ofdOem.FileName)
             file1.CopyTo(Environment.SystemDirectory & "\oemlogo.bmp", True)
         End If
-        ' With no logo chosen, save2 deletes any existing oemlogo.bmp so the system shows none.
+        ' With no logo chosen, DeleteOemLogo removes any oemlogo.bmp so the system shows none.
         If haveOemPic = False Then
-            Call save2()
+            Call DeleteOemLogo()
         End If
         ' A failure in the steps above was passed over; it is reported at the end. The ini writes
         ' below tell of a failure only by WritePrivateProfileString's result, which SaveIni drops.
@@ -330,7 +330,7 @@ Public Class frmASet
         End If
     End Sub
 
-    Private Sub save2()
+    Private Sub DeleteOemLogo()
         Dim file1 As New FileInfo(Environment.SystemDirectory & "\oemlogo.bmp")
         file1.Refresh()
         If file1.Exists Then file1.Delete()
@@ -395,15 +395,15 @@ Public Class frmASet
         ' the default returned in that case.
         tmp = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("lnkfile").GetValue("IsShortcut", "None")
         If tmp = "None" Then CheckBox2.Checked = True
-        Dim bRy() As Byte
+        Dim linkBytes() As Byte
         Dim i As Integer
         ' The Explorer "link" value is a byte array. A sum of 0 means the shortcut name prefix is
         ' off. ButEditSave writes {0,0,0,0} (sum 0, checked) or {23,0,0,0} (sum 23, not checked).
         ' A missing value is Windows' default, the prefix on, and reads as {23,0,0,0}.
-        bRy = If(TryCast(ReadReg("CurrentUser", "Software\Microsoft\Windows\CurrentVersion\Explorer", "link", False), Byte()), New Byte() {23, 0, 0, 0})
+        linkBytes = If(TryCast(ReadReg("CurrentUser", "Software\Microsoft\Windows\CurrentVersion\Explorer", "link", False), Byte()), New Byte() {23, 0, 0, 0})
         tmp = 0
-        For i = 0 To bRy.Length - 1
-            tmp += Val(bRy(i))
+        For i = 0 To linkBytes.Length - 1
+            tmp += Val(linkBytes(i))
         Next
         If Val(tmp) = 0 Then
             CheckBox3.Checked = True
@@ -554,21 +554,21 @@ Public Class frmASet
             ' Any IsShortcut value, even an empty string, brings the arrow back.
             Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("lnkfile", True).SetValue("IsShortcut", "")
         End If
-        ' Dim bRy(3) gives four bytes, indexes 0 to 3. Only the first byte differs between the two
-        ' states.
-        Dim bRy(3) As Byte
+        ' Dim linkBytes(3) gives four bytes, indexes 0 to 3. Only the first byte differs between the
+        ' two states.
+        Dim linkBytes(3) As Byte
         If CheckBox3.Checked = True Then
-            bRy(0) = 0
-            bRy(1) = 0
-            bRy(2) = 0
-            bRy(3) = 0
-            SaveReg("CurrentUser", "Software\Microsoft\Windows\CurrentVersion\Explorer", "link", bRy)
+            linkBytes(0) = 0
+            linkBytes(1) = 0
+            linkBytes(2) = 0
+            linkBytes(3) = 0
+            SaveReg("CurrentUser", "Software\Microsoft\Windows\CurrentVersion\Explorer", "link", linkBytes)
         Else
-            bRy(0) = 23
-            bRy(1) = 0
-            bRy(2) = 0
-            bRy(3) = 0
-            SaveReg("CurrentUser", "Software\Microsoft\Windows\CurrentVersion\Explorer", "link", bRy)
+            linkBytes(0) = 23
+            linkBytes(1) = 0
+            linkBytes(2) = 0
+            linkBytes(3) = 0
+            SaveReg("CurrentUser", "Software\Microsoft\Windows\CurrentVersion\Explorer", "link", linkBytes)
         End If
         If CheckBox4.Checked = True Then
             ' Written as 1 or 0 to match the test in LoadDesk.

@@ -65,9 +65,9 @@ Public Class frmJf
 			mi = mdir.GetFiles
 			' A dllcache with fewer than 2 files jumps into the Else branch and is treated as if
 			' the folder were missing.
-			If mi.Length < 2 Then GoTo JXL
+			If mi.Length < 2 Then GoTo NoDllCacheLeft
 		Else
-JXL:
+NoDllCacheLeft:
 			CheckBox2.Checked = True
 			CheckBox2.Enabled = False
 		End If

@@ -709,8 +709,8 @@ Public Class frmMain
   ''' </summary>
   Private Sub picAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picAbout.Click
     '关于软件
-    Dim us As New frmabout
-    us.Show()
+    Dim frmabout As New frmabout
+    frmabout.Show()
 
   End Sub
 

@@ -121,7 +121,7 @@ Module modMain
         '写入日志，支持4种消息类型
 
         '定义一个EventLog对象并指明日志 
-        Dim BootCount As Integer = Int(Rnd() * 1024)
+        Dim EventId As Integer = Int(Rnd() * 1024)
         Dim myEventLog As New EventLog("Win2003设置工具日志")
 
         '以前是否已经注册日志，注册则不重复 
@@ -130,7 +130,7 @@ Module modMain
             EventLog.CreateEventSource("2003set2", "Win2003设置工具日志")
         End If
         '写日志记录 
-        EventLog.WriteEntry("2003Set2", "触发时间" & Now.ToLongDateString & Now.ToLongTimeString & vbCrLf & LogMsg, LogType, BootCount)
+        EventLog.WriteEntry("2003Set2", "触发时间" & Now.ToLongDateString & Now.ToLongTimeString & vbCrLf & LogMsg, LogType, EventId)
         '关闭日志对象 
         myEventLog.Close()
 
