@@ -19,7 +19,6 @@ Public Class FrmPro
 		IsFrmProAct = True
 
 		Dim i As Integer
-		Dim myProcess As New Process
 
 		Dim myProcesses As Process() = Process.GetProcesses
 
@@ -62,8 +61,6 @@ Public Class FrmPro
 
 		lstMod.Items.Clear()
 
-		Dim i As Integer
-		Dim myProcess As New Process
 		Dim myProcessModules As ProcessModuleCollection
 
 		' Only the first process with the selected name is shown, whichever entry of that name was
@@ -316,7 +313,6 @@ Public Class FrmPro
 			If lstMod.SelectedItems.Count = 0 Then
 				Exit Sub
 			End If
-			Dim myProcess As New Process
 			Dim myProcessModules As ProcessModuleCollection
 			' The process and its module collection are fetched again by name. The selected index
 			' is assumed to still match the order used when lstMod was filled.
@@ -414,7 +410,6 @@ Public Class FrmPro
 			Exit Sub
 		Else
 			Try
-				Dim myProcess As New Process
 				Dim myProc As Process() = Process.GetProcessesByName((lbPro.SelectedItem))
 				myProc(0).Kill()
 				myProc(0).WaitForExit()

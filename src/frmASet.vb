@@ -305,8 +305,7 @@ Public Class frmASet
         ' A failure in the steps above was passed over; it is reported at the end. The ini writes
         ' below tell of a failure only by WritePrivateProfileString's result, which SaveIni drops.
         Dim failure As String = If(Err.Number > 0, Err.Description, "")
-        Dim ifiles As Integer, i As Integer
-        ifiles = FreeFile()
+        Dim i As Integer
         ' The prompt texts that LoadOem shows in empty boxes are saved as empty.
         SaveIni("General", "Model", If(txtOem.Text = "请输入OEM厂商名称", "", txtOem.Text), Environment.SystemDirectory & "\oeminfo.ini")
         SaveIni("General", "Manufacturer", If(txtOemAdd.Text = "请输入OEM厂商地址", "", txtOemAdd.Text), Environment.SystemDirectory & "\oeminfo.ini")

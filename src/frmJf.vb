@@ -26,7 +26,7 @@ Public Class frmJf
 		Label2.Text = "Windows系统所在的分区"
 		' This flag stays True while the form is open and is cleared in frmJf_Closing.
 		IsfrmJfAct = True
-		Dim Fs As IFileSystem3, fdri As Drive, fdir As IFolder, mdir As DirectoryInfo, mfile As FileInfo, tmp As String, i As Short
+		Dim Fs As IFileSystem3, mdir As DirectoryInfo, mfile As FileInfo, tmp As String
 		' The first three characters give the drive root, e.g. "C:\", which is the key used for
 		' Fs.Drives.
 		tmp = Environment.SystemDirectory.Substring(0, 3)

@@ -25,7 +25,6 @@ Public Class frmServer
 
     '载入系统服务
     Private Sub LoadServer(ByVal svrType As String)
-        Dim sc As New ServiceController
         Dim serv() As ServiceController
         Dim memo As String
 

@@ -17,8 +17,6 @@ Partial Public Class frmSet2
         ' carries on to the next setting.
         On Error Resume Next
         Dim temp As Object
-        Dim temp2 As System.EventArgs
-        Dim temp3 As Object
         Dim RetStr As Object
         RetStr = ReadReg("", "SOFTWARE\Microsoft\Windows\CurrentVersion\policies\system", "disablecad", False)
         ' Loading only ever sets boxes to True, so each box otherwise keeps its designer state.
@@ -226,9 +224,9 @@ Partial Public Class frmSet2
         If Val(RetStr) <= 5 Then
             trbBoot.Value = Val(RetStr)
         End If
-        ' This calls the handler directly to refresh its display for the loaded value. The
-        ' arguments are never assigned, so the handler must not use sender or e.
-        trbBoot_Scroll(temp3, temp2)
+        ' This calls the handler directly to refresh its display for the loaded value. Both
+        ' arguments are Nothing, so the handler must not use sender or e.
+        trbBoot_Scroll(Nothing, Nothing)
         RetStr = ReadReg("", "SYSTEM\CurrentControlSet\Control\CrashControl", "CrashDumpEnabled", False)
         If Val(RetStr) = 0 Then
             CheckBox31.Checked = True

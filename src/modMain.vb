@@ -14,13 +14,7 @@ Module modMain
 	Public IsFrmClearAct As Boolean
 	Public IsFrmInfoAct As Boolean
 	
-	Private lpApplicationName As String
-	Private lpKeyName As String
 	Private lpDefault As String
-	Private lpReturnedString As String
-	Private nSize As Long
-	Private lpFileName As String
-	Private retval As Long
 	
     Public Declare Sub GlobalMemoryStatus Lib "kernel32" (ByRef lpBuffer As MEMORYSTATUS)
 
@@ -43,8 +37,6 @@ Module modMain
         Public dwAvailVirtual As Integer
     End Structure
 
-
-    Private Filename As String
 
     ''' <summary>
     ''' x of "" or "LocalMachine" reads HKLM, "CurrentUser" reads HKCU, and anything else returns
@@ -120,9 +112,7 @@ Module modMain
     Public Function WriteLog(ByVal LogMsg As String, Optional ByVal LogType As EventLogEntryType = EventLogEntryType.Information)
         '写入日志，支持4种消息类型
 
-        '定义一个EventLog对象并指明日志 
         Dim EventId As Integer = Int(Rnd() * 1024)
-        Dim myEventLog As New EventLog("Win2003设置工具日志")
 
         '以前是否已经注册日志，注册则不重复 
         If Not EventLog.SourceExists("2003set2") Then
@@ -131,8 +121,6 @@ Module modMain
         End If
         '写日志记录 
         EventLog.WriteEntry("2003Set2", "触发时间" & Now.ToLongDateString & Now.ToLongTimeString & vbCrLf & LogMsg, LogType, EventId)
-        '关闭日志对象 
-        myEventLog.Close()
 
 
     End Function
