@@ -42,7 +42,7 @@ Public Class frmASet
         ' Saves before starting cmd.exe so the new console runs the updated script. If the user
         ' declines inside SaveCmd, the console still opens with the old settings.
         Call SaveCmd()
-        Call Shell("cmd.exe", 1)
+        Call Shell("cmd.exe", AppWinStyle.NormalFocus)
     End Sub
 
     Private Sub butCmdLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butCmdLoad.Click
@@ -349,7 +349,7 @@ Public Class frmASet
 
     Private Sub butOemV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butOemV.Click
         ' Opens the System Properties dialog, where the saved OEM text and logo appear.
-        Call Shell("rundll32.exe shell32.dll,Control_RunDLLAsUser sysdm.cpl", 2)
+        Call Shell("rundll32.exe shell32.dll,Control_RunDLLAsUser sysdm.cpl", AppWinStyle.MinimizedFocus)
     End Sub
 
     Private Sub butOemExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butOemExit.Click
@@ -461,7 +461,7 @@ Public Class frmASet
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         ' Nothing is opened while no folder has been selected.
         If txtDeskDir.Text = "" Then Exit Sub
-        Call Shell("explorer.exe " & txtDeskDir.Text, 1)
+        Call Shell("explorer.exe " & txtDeskDir.Text, AppWinStyle.NormalFocus)
     End Sub
 
     Private Sub butDeskEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butDeskEdit.Click

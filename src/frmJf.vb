@@ -189,9 +189,9 @@ NoDllCacheLeft:
 
 		'================主程序部分结束======================================
 
-		Call WriteLog("成功启动系统减肥实用程序。", 4)
+		Call WriteLog("成功启动系统减肥实用程序。", EventLogEntryType.Information)
 		If Err.Number > 0 Then Call MessageBox.Show("系统减肥实用程序发生一个严重的错误！请重新下载安装本软件！", "错误", MessageBoxButtons.OK, MessageBoxIcon.Stop)
-		If Err.Number > 0 Then Call WriteLog("在载入系统减肥实用程序时发生一个错误：" & Err.Description, 1)
+		If Err.Number > 0 Then Call WriteLog("在载入系统减肥实用程序时发生一个错误：" & Err.Description, EventLogEntryType.Error)
 	End Sub
 
 	Private Sub frmJf_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
@@ -230,13 +230,13 @@ NoDllCacheLeft:
 			If mfile.Exists Then mfile.Delete()
 			mfile = New FileInfo(s & "\Driver Cache\i386\sp2.cab")
 			If mfile.Exists Then mfile.Delete()
-			Call WriteLog("系统减肥实用程序成功的删除了驱动程序备份文件：" & s & "\Driver Cache\i386\driver.cab", 4)
+			Call WriteLog("系统减肥实用程序成功的删除了驱动程序备份文件：" & s & "\Driver Cache\i386\driver.cab", EventLogEntryType.Information)
 		End If
 		If CheckBox2.Checked = True And CheckBox2.Enabled = True Then
 			' The True argument waits for sfc to exit, so the log entry and the refresh come after
 			' the purge finishes.
 			Shell(System.Environment.SystemDirectory & "\sfc.exe /purgecache", AppWinStyle.Hide, True)
-			Call WriteLog("系统减肥实用程序成功的删除了所有DLL备份文件：" & System.Environment.SystemDirectory & "\dllcache\*.*", 4)
+			Call WriteLog("系统减肥实用程序成功的删除了所有DLL备份文件：" & System.Environment.SystemDirectory & "\dllcache\*.*", EventLogEntryType.Information)
 		End If
 		If CheckBox3.Checked = True And CheckBox3.Enabled = True Then
 			mdir = New DirectoryInfo(s & "\help")
@@ -250,7 +250,7 @@ NoDllCacheLeft:
 				SaveReg("", "SYSTEM\CurrentControlSet\Services\helpsvc", "Start", 4)
 				objService.Close()
 				mdir.Delete(True)
-				Call WriteLog("系统减肥实用程序成功的删除了所有系统帮助文件：" & s & "\help\*.*", 4)
+				Call WriteLog("系统减肥实用程序成功的删除了所有系统帮助文件：" & s & "\help\*.*", EventLogEntryType.Information)
 			End If
 		End If
 		If CheckBox4.Checked = True And CheckBox4.Enabled = True Then
@@ -264,7 +264,7 @@ NoDllCacheLeft:
 			If mdir.Exists Then mdir.Delete(True)
 			mdir = New DirectoryInfo(s & "\ime\IMKR6_1")
 			If mdir.Exists Then mdir.Delete(True)
-			Call WriteLog("系统减肥实用程序成功的删除了部分日韩和繁体中文输入法", 4)
+			Call WriteLog("系统减肥实用程序成功的删除了部分日韩和繁体中文输入法", EventLogEntryType.Information)
 		End If
 		If CheckBox5.Checked = True And CheckBox5.Enabled = True Then
 			mdir = New DirectoryInfo(s & "\Prefetch")
@@ -286,13 +286,13 @@ NoDllCacheLeft:
 			mdir = New DirectoryInfo(System.Environment.GetFolderPath(System.Environment.SpecialFolder.History))
 			If mdir.Exists Then mdir.Delete(True) : Fs.CreateFolder(System.Environment.GetFolderPath(System.Environment.SpecialFolder.History))
 
-			Call WriteLog("系统减肥实用程序成功的清除了部分系统临时文件、系统预读文件、IE临时文件、历史记录，但是由于某些进程正在使用一些文件，所以有少数文件将无法删除。", 4)
+			Call WriteLog("系统减肥实用程序成功的清除了部分系统临时文件、系统预读文件、IE临时文件、历史记录，但是由于某些进程正在使用一些文件，所以有少数文件将无法删除。", EventLogEntryType.Information)
 		End If
 		If CheckBox6.Checked = True And CheckBox6.Enabled = True Then
 			mdir = New DirectoryInfo(s & "\Web\Wallpaper")
 			If mdir.Exists Then
 				mdir.Delete(True)
-				Call WriteLog("系统减肥实用程序成功的删除了系统自带的墙纸文件，目录是:" & s & "\Web\Wallpaper", 4)
+				Call WriteLog("系统减肥实用程序成功的删除了系统自带的墙纸文件，目录是:" & s & "\Web\Wallpaper", EventLogEntryType.Information)
 			End If
 			'删除screen，*.scr和BMP文件
 			i = 0
@@ -355,7 +355,7 @@ NoDllCacheLeft:
 			mfile = New FileInfo(Environment.SystemDirectory & "\sstext3d.scr")
 			If mfile.Exists Then mfile.Delete() : i += 1
 
-			Call WriteLog("系统减肥实用程序成功的删除系统自带的BMP图片和屏幕保护程序" & CStr(i) & "个", 4)
+			Call WriteLog("系统减肥实用程序成功的删除系统自带的BMP图片和屏幕保护程序" & CStr(i) & "个", EventLogEntryType.Information)
 		End If
 
 		' i is reset here because the fonts count is logged on its own.
@@ -366,10 +366,10 @@ NoDllCacheLeft:
 			mfile = New FileInfo(s & "\Fonts\simhei.ttf") : If mfile.Exists Then mfile.Delete() : i += 1
 			mfile = New FileInfo(s & "\Fonts\MSMINCHO.TTC") : If mfile.Exists Then mfile.Delete() : i += 1
 			mfile = New FileInfo(s & "\Fonts\batang.ttc") : If mfile.Exists Then mfile.Delete() : i += 1
-			Call WriteLog("系统减肥实用程序成功的删除系统自带的字体文件" & CStr(i) & "个", 4)
+			Call WriteLog("系统减肥实用程序成功的删除系统自带的字体文件" & CStr(i) & "个", EventLogEntryType.Information)
 		End If
 		' The error is logged before the load handler runs, whose On Error statement clears it.
-		If Err.Number > 0 Then Call WriteLog("在进行系统减肥时发生一个错误：" & Err.Description, 1)
+		If Err.Number > 0 Then Call WriteLog("在进行系统减肥时发生一个错误：" & Err.Description, EventLogEntryType.Error)
 		' Running the load handler again redraws the disk bar and disables the items just removed.
 		' It also writes the startup log entry again.
 		frmJf_Load(sender, e)

@@ -145,14 +145,14 @@ Public Class frmServer
         Dim c As String
         For i = 0 To lv1.Items.Count - 1
             c += "***************************************"
-            c += "*******************************" & Chr(13) & Chr(10)
-            c += "服务名称：" & lv1.Items(i).Text & Chr(13) & Chr(10)
+            c += "*******************************" & vbCrLf
+            c += "服务名称：" & lv1.Items(i).Text & vbCrLf
             ' Indices 1 to 5 rely on LoadServer adding exactly five subitems in column order.
-            c += "友好名称：" & lv1.Items(i).SubItems(1).Text & Chr(13) & Chr(10)
-            c += "服务状态：" & lv1.Items(i).SubItems(2).Text & Chr(13) & Chr(10)
-            c += "启动类型：" & lv1.Items(i).SubItems(3).Text & Chr(13) & Chr(10)
-            c += "服务类型：" & lv1.Items(i).SubItems(4).Text & Chr(13) & Chr(10)
-            c += "服务说明：" & lv1.Items(i).SubItems(5).Text & Chr(13) & Chr(10)
+            c += "友好名称：" & lv1.Items(i).SubItems(1).Text & vbCrLf
+            c += "服务状态：" & lv1.Items(i).SubItems(2).Text & vbCrLf
+            c += "启动类型：" & lv1.Items(i).SubItems(3).Text & vbCrLf
+            c += "服务类型：" & lv1.Items(i).SubItems(4).Text & vbCrLf
+            c += "服务说明：" & lv1.Items(i).SubItems(5).Text & vbCrLf
         Next
         f = FreeFile()
         ' Output mode replaces an existing file of the same name.
@@ -169,7 +169,7 @@ Public Class frmServer
         Dim a As Integer
         Dim sName As String
         If lv1.CheckedItems.Count = 0 Then
-            MessageBox.Show("您没有选择任何服务！请重新选择。", "提示", 0, MessageBoxIcon.Information)
+            MessageBox.Show("您没有选择任何服务！请重新选择。", "提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             For a = 0 To lv1.CheckedItems.Count - 1
                 '服务名
@@ -188,9 +188,9 @@ Public Class frmServer
         Dim a As Integer
         Dim sName As String
         If lv1.CheckedItems.Count = 0 Then
-            MessageBox.Show("您没有选择任何服务！请重新选择。", "提示", 0, MessageBoxIcon.Information)
+            MessageBox.Show("您没有选择任何服务！请重新选择。", "提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
-            Dim re As DialogResult = MessageBox.Show("您真的要禁用这些服务吗？" & Chr(13) & Chr(10) & "禁用这些服务可能导致系统或者某些应用程序无法正常运行！", "提示", MessageBoxButtons.OKCancel, MessageBoxIcon.Question)
+            Dim re As DialogResult = MessageBox.Show("您真的要禁用这些服务吗？" & vbCrLf & "禁用这些服务可能导致系统或者某些应用程序无法正常运行！", "提示", MessageBoxButtons.OKCancel, MessageBoxIcon.Question)
             ' Closing the box with Esc also returns Cancel and aborts.
             If re = DialogResult.Cancel Then Exit Sub
             For a = 0 To lv1.CheckedItems.Count - 1

@@ -133,9 +133,9 @@ Module modMain
         ' 256 spaces give the API a buffer; values longer than 255 characters are cut short.
         RetStr = LSet(RetStr, 256)
         GetPrivateProfileString(ApplicationName, KeyName, lpDefault, RetStr, Len(RetStr), lpFileName)
-        ' The API writes a text ending in Chr(0), so only the part before it is kept; a missing
+        ' The API writes a text ending in vbNullChar, so only the part before it is kept; a missing
         ' key gives "".
-        ReadIni = Left(RetStr, InStr(RetStr, Chr(0)) - 1)
+        ReadIni = Left(RetStr, InStr(RetStr, vbNullChar) - 1)
         Exit Function
     End Function
 
