@@ -80,6 +80,15 @@ Public Class ASetTests
         Assert.False(File.Exists("/oeminfo.ini"))
     End Sub
 
+    ''' <summary>Writes a 7x5 bitmap into the Windows folder for the user to pick as the logo.</summary>
+    Private Function NewLogo() As String
+        Dim logo As String = Path.Combine(windir, "logo.bmp")
+        Using picture As New Bitmap(7, 5)
+            picture.Save(logo, Imaging.ImageFormat.Bmp)
+        End Using
+        Return logo
+    End Function
+
     <Fact>
     Public Sub OemSavesNoPromptTextAndReportsAFailedLogoCopy()
         Dim aset As frmASet = Open(Function(f) f.tapOem)
@@ -88,10 +97,7 @@ Public Class ASetTests
         aset.butOemSave.PerformClick()
         Assert.Equal({"[General]", "Model=", "Manufacturer="}, File.ReadAllLines("/oeminfo.ini"))
         ' The chosen picture is gone by the time it is copied.
-        Dim logo As String = Path.Combine(windir, "logo.bmp")
-        Using picture As New Bitmap(7, 5)
-            picture.Save(logo, Imaging.ImageFormat.Bmp)
-        End Using
+        Dim logo As String = NewLogo()
         Host.ChooseFile(aset.ofdOem, logo)
         File.Delete(logo)
         Host.Answer(DialogResult.OK)
@@ -113,10 +119,7 @@ Public Class ASetTests
         aset.txtOem.Text = "型号一"
         aset.txtOemAdd.Text = "示例制造"
         aset.txtOemInfo.Text = String.Join(vbCrLf, {"s1", "", "s3", "s4", "s5", "s6", "s7"})
-        Dim logo As String = Path.Combine(windir, "logo.bmp")
-        Using picture As New Bitmap(7, 5)
-            picture.Save(logo, Imaging.ImageFormat.Bmp)
-        End Using
+        Dim logo As String = NewLogo()
         Host.ChooseFile(aset.ofdOem, logo)
         Host.Answer(DialogResult.OK)
         aset.butOemSave.PerformClick()
